@@ -21,7 +21,7 @@ Partial Public Class Form1
         Dim tbs As TextBox() = New TextBox() {TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10, TextBox11, TextBox14, TextBox15, TextBox16, TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox22, TextBox23, TextBox24, TextBox25, TextBox26, TextBox27, TextBox3, TextBox2}
 
         Dim apusr As String = Application.ExecutablePath
-        Dim apfolder As String = Strings.Left(apusr, InStrRev(apusr, "\"))
+        Dim apfolder As String = Strings.Left(apusr, InStrRev(apusr, IO.Path.DirectorySeparatorChar))
         svfolder = apfolder & "save file"
         rstfolder = apfolder & "result"
 
@@ -54,10 +54,10 @@ Partial Public Class Form1
         ' This places lb2 inside cell (1,0), just past the cell border.
         lb2.Left = dgv.RowHeadersWidth + dgv.Columns(0).Width + 1
         lb2.Top = dgv.ColumnHeadersHeight + 10
-        lb2.Image = New Bitmap(apfolder & "img\Initial.jpg")
-        PictureBox1.ImageLocation = apfolder & "img\noimg.jpg"
-        PictureBox2.ImageLocation = apfolder & "img\thermal model.bmp"
-        PictureBox3.ImageLocation = apfolder & "img\circuit configuration.bmp"
+        lb2.Image = New Bitmap(apfolder & "img" & IO.Path.DirectorySeparatorChar & "Initial.jpg")
+        PictureBox1.ImageLocation = apfolder & "img" & IO.Path.DirectorySeparatorChar & "noimg.jpg"
+        PictureBox2.ImageLocation = apfolder & "img" & IO.Path.DirectorySeparatorChar & "thermal model.bmp"
+        PictureBox3.ImageLocation = apfolder & "img" & IO.Path.DirectorySeparatorChar & "circuit configuration.bmp"
 
         'fill in combobox of dud
         For c = 0 To 199

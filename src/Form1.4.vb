@@ -64,8 +64,8 @@ Partial Public Class Form1
         Dim infolabel As Label()
         Dim inforows As Integer()
         Dim selectedtxt As String
-        Dim exedir As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, "\"))
-        Dim noimg_array As String() = {"", exedir + "img\noimg.jpg"}
+        Dim exedir As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
+        Dim noimg_array As String() = {"", exedir + "img" & IO.Path.DirectorySeparatorChar & "noimg.jpg"}
         Dim dudname As TextBox()
 
         ' -1 means no module matched. Every later read of data(index0 + k) depends on this search
@@ -96,7 +96,7 @@ Partial Public Class Form1
             ' The third default is Int(field 5 * 0.353), for example 100 -> 35. Fields 7 and 8
             ' fill two pairs of boxes.
             dattmp0 = New String() {60, 10, Int(data(index0 + 5) * 0.353), 0.9, 1, data(index0 + 6), data(index0 + 7), data(index0 + 8), data(index0 + 7), data(index0 + 8)}
-            noimg_array(0) = exedir + "img\" + data(index0 + 2) + ".jpg"
+            noimg_array(0) = exedir + "img" & IO.Path.DirectorySeparatorChar + data(index0 + 2) + ".jpg"
             If My.Computer.FileSystem.FileExists(noimg_array(0)) Then PictureBox1.ImageLocation = noimg_array(0) Else PictureBox1.ImageLocation = noimg_array(1)
 
             For t2 = 0 To 5
@@ -237,15 +237,15 @@ Partial Public Class Form1
         rthave()
     End Sub
 
-    Private Sub TextBox5_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox5_TextChanged(sender As Object, e As EventArgs) Handles TextBox5.TextChanged
         rthave()
     End Sub
 
-    Private Sub TextBox6_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox6_TextChanged(sender As Object, e As EventArgs) Handles TextBox6.TextChanged
         rthave()
     End Sub
 
-    Private Sub TextBox7_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox7_TextChanged(sender As Object, e As EventArgs) Handles TextBox7.TextChanged
         rthave()
     End Sub
 
@@ -268,7 +268,7 @@ Partial Public Class Form1
         TextBox3.Text = vbfunction.numdisp(rthh, 3)
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If index0 = -1 Then
             MsgBox(msg(0).Item("select_mdl"), MsgBoxStyle.Critical)
             TabControl1.SelectedTab = TabPage1
@@ -283,7 +283,7 @@ Partial Public Class Form1
         newform.Show()
     End Sub
 
-    Private Sub Button19_Click(sender As Object, e As EventArgs)
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
         If index0 = -1 Then
             MsgBox(msg(0).Item("select_mdl"), MsgBoxStyle.Critical)
             TabControl1.SelectedTab = TabPage1
@@ -307,6 +307,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub valuereset(sender As DataGridView)
+        ' Mono empties the grid for a moment when it creates the grid's window.
+        If sender.Rows.Count = 0 Then Return
         For i = 0 To sender.Rows.Count - 1
             sender(0, i).Value = i + 1
         Next
@@ -317,7 +319,7 @@ Partial Public Class Form1
         sender(1, 0).ReadOnly = True
     End Sub
 
-    Private Sub Insertdefault_Click(sender As Object, e As EventArgs)
+    Private Sub Insertdefault_Click(sender As Object, e As EventArgs) Handles Button10.Click
         If index0 = -1 Then
             MsgBox(msg(0).Item("select_mdl"), MsgBoxStyle.Critical)
             TabControl1.SelectedTab = TabPage1
@@ -434,14 +436,14 @@ Partial Public Class Form1
         dgvhandle.delete(copyrangeS, dgv)
     End Sub
 
-    Private Sub delete_all_datagridview1(sender As Object, e As EventArgs)
+    Private Sub delete_all_datagridview1(sender As Object, e As EventArgs) Handles Button20.Click
         dgv.SelectAll()
         Dim copyrangeS = dgvhandle.getselectedcells(dgv)
         dgvhandle.delete(copyrangeS, dgv)
     End Sub
 
 
-    Private Sub TabPage4_Enter(sender As Object, e As EventArgs)
+    Private Sub TabPage4_Enter(sender As Object, e As EventArgs) Handles TabPage4.Enter
         Try
             ' Any existing window is disposed first; a missing or already disposed one is ignored.
             f4.Dispose()
@@ -492,7 +494,7 @@ Partial Public Class Form1
         f4.Dispose()
     End Sub
 
-    Private Sub TabPage2_Enter(sender As Object, e As EventArgs)
+    Private Sub TabPage2_Enter(sender As Object, e As EventArgs) Handles TabPage2.Enter
         f4.Dispose()
     End Sub
 
@@ -527,15 +529,15 @@ Partial Public Class Form1
         f4.Refresh()
     End Sub
 
-    Private Sub button_DC_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub button_DC_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton11.CheckedChanged
         modrangecap()
     End Sub
 
-    Private Sub button_2arm_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub button_2arm_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
         modrangecap()
     End Sub
 
-    Private Sub button_3arm_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub button_3arm_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
         modrangecap()
     End Sub
 

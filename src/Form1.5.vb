@@ -44,8 +44,6 @@ Partial Public Class Form1
     Dim cob() As ComboBox
     Dim dud() As DomainUpDown
 
-    Public allctrtext()()()() As String
-    Public ctrtext()() As String
     Public decdot As Boolean
     Public svfolder As String
     Public rstfolder As String
@@ -111,7 +109,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Form1_Unload(sender As Object, e As EventArgs) Handles Me.FormClosing
         ' Keeps the trailing "\", so the file name can be appended directly.
-        Dim a As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, "\"))
+        Dim a As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
         Dim tw As TextWriter
         Try
             tw = My.Computer.FileSystem.OpenTextFileWriter(a & "system (never touch or erase)\status.bin", False, Encoding.Default)
@@ -215,8 +213,8 @@ Partial Public Class Form1
         Else
             ' The folder is remembered before the error check, so even a failed save keeps it for
             ' the next dialog.
-            svfolder = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
-            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
+            svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
+            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             If cl(0) = 2 Then
                 MsgBox(msg(0)("filesave_error0") & cl(1) & msg(0)("filesave_error1"), MsgBoxStyle.Critical)
                 Exit Sub
@@ -261,7 +259,7 @@ Partial Public Class Form1
         If cl(0) = 1 Then
             Exit Sub
         Else
-            svfolder = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
+            svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             msg2 = msg(0)("fileload_error0") & cl(1)
             ' 2 and 3 are separate failure results from fileload and each has its own message.
             If cl(0) = 2 Then
@@ -304,13 +302,13 @@ Partial Public Class Form1
     ''' The .sv2 file holds the static load: five radio states with RadioButton11 last, nine text
     ''' boxes, then CheckBox1. The load handler reads the same order.
     ''' </summary>
-    Private Sub static_load_save_Click(sender As Object, e As EventArgs)
+    Private Sub static_load_save_Click(sender As Object, e As EventArgs) Handles Button16.Click
         Dim cl As ArrayList = filesave("binary(*.sv2)|*.sv2", "", svfolder, softname)
         If cl(0) = 1 Then
             Exit Sub
         Else
-            svfolder = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
-            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
+            svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
+            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             If cl(0) = 2 Then
                 MsgBox(msg(0)("filesave_error0") & cl(1) & msg(0)("filesave_error1"), MsgBoxStyle.Critical)
                 Exit Sub
@@ -349,14 +347,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub static_load_load_Click(sender As Object, e As EventArgs)
+    Private Sub static_load_load_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Dim cl As ArrayList = fileload("binary(*.sv2)|*.sv2", "", svfolder, softname)
         Dim ni As Boolean
         Dim msg2 As String
         If cl(0) = 1 Then
             Exit Sub
         Else
-            svfolder = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
+            svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             msg2 = msg(0)("fileload_error0") & cl(1)
             If cl(0) = 2 Then
                 MsgBox(msg2 & msg(0)("fileload_error1"), MsgBoxStyle.Critical)
@@ -405,13 +403,13 @@ Partial Public Class Form1
     ''' The .sv3 file holds the dynamic-load condition: four radio states, four text boxes, dud(2),
     ''' then the grid.
     ''' </summary>
-    Private Sub dynamic_load_condition_save_Click(sender As Object, e As EventArgs)
+    Private Sub dynamic_load_condition_save_Click(sender As Object, e As EventArgs) Handles Button17.Click
         Dim cl As ArrayList = filesave("binary(*.sv3)|*.sv3", "", svfolder, softname)
         If cl(0) = 1 Then
             Exit Sub
         Else
-            svfolder = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
-            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), "\") - 1)
+            svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
+            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             If cl(0) = 2 Then
                 MsgBox(msg(0)("filesave_error0") & cl(1) & msg(0)("filesave_error1"), MsgBoxStyle.Critical)
                 Exit Sub

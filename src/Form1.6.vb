@@ -7,7 +7,6 @@ Imports Microsoft.VisualBasic
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public url()()() As Dictionary(Of String, String)
     Dim lb2 As Label
     Public data() As String
 
@@ -17,7 +16,7 @@ Partial Public Class Form1
     '動特性ロード
     '-----------------------------------------------------------------
 
-    Private Sub dynamic_load_condition_load_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dynamic_load_condition_load_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button18.Click
         ' Status 1 from fileload ends quietly with no message; 2 and 3 are reported as load errors
         ' below.
         Dim target = vbfunction.fileload("binary(*.sv3)|*.sv3", "", svfolder, softname)
@@ -27,7 +26,7 @@ Partial Public Class Form1
             ' Keeps only the folder part of the chosen path, e.g. "C:\work\a.sv3" gives "C:\work".
             ' This runs before the error checks, so the folder is remembered even when loading
             ' fails.
-            svfolder = Strings.Left(CType(target(1), String), InStrRev(CType(target(1), String), "\", -1) - 1)
+            svfolder = Strings.Left(CType(target(1), String), InStrRev(CType(target(1), String), IO.Path.DirectorySeparatorChar, -1) - 1)
 
 
             Dim cap As String = CType(msg(0)("fileload_error0") & target(1), String)
@@ -118,7 +117,7 @@ Partial Public Class Form1
         obj.Dispose()
     End Sub
 
-    Private Sub RadioButton10_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RadioButton10_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton10.CheckedChanged
         ' Runs only while fsttag is False.
         If fsttag = False Then
             If RadioButton10.Checked = True Then

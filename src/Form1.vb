@@ -33,6 +33,12 @@ Partial Public Class Form1
     Public tips(confidential - 1)() As String
 
     Public index0 As Integer = -1
+    ' The last copied or cut grid range, as dgvhandle.getselectedcells gives it.
+    Dim copyrange As Integer()()
+    ' The number of module types in data.
+    Public ntype As Integer
+    ' The module data field that each of cob(0) to cob(4) shows.
+    Dim cobindex As Integer()
     ''' <summary>
     ''' Upper bound numform - 1 gives 8 slots, 0 to 7.
     ''' </summary>
@@ -55,3 +61,12 @@ Partial Public Class Form1
     End Sub
 
 End Class
+
+''' <summary>
+''' State that Form1 sets and Form2 reads: the calculation kind (0 one point, 1 dynamic, 2 sweep)
+''' and the five input-error texts that Label24_TextChanged builds.
+''' </summary>
+Public Module calcstate
+    Public caltag As Integer
+    Public dataread_errmsg As String()
+End Module

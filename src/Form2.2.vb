@@ -27,11 +27,14 @@ Partial Public Class Form2
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
 
-    Public msg() As Dictionary(Of String, String)
+    Public msg(Form1.confidential - 1) As Dictionary(Of String, String)
+    Dim newlb As New List(Of Label)
+    Dim ctrtext(Form1.confidential - 1)() As String
+    Dim tips(Form1.confidential - 1)() As String
+    Dim control(Form1.confidential - 1)() As Object
 
-    Private caltag As Integer
     Private calhsink, onlyavetemp As Boolean
-    Private blanknum As Integer
+    Private blanknum As Integer = -1
     Dim t1cycle As Double
     Dim nsamp As Integer
     Dim timedat(), fodat(), icdat(), fcdat(), pfdat(), modrdat(), vccdat(), modarmdat(), rgondat(), rgoffdat(), _
@@ -39,19 +42,28 @@ Partial Public Class Form2
          tigbtdat(), tfwddat(), tcasedat(), tfindat(), _
         tigbtmaxdat(), tfwdmaxdat(), tcasemaxdat(), tfinmaxdat(), tigbtmindat(), tfwdmindat(), tcasemindat(), tfinmindat() As Double
     Dim nsampdat As Double
-    Dim numpic As Integer
-    Dim pix(), picrange()()() As Integer
-    Dim manyplot() As Boolean
-    Dim plotsort()() As Integer
+    Const numpic As Integer = 3
+    Dim pix(), picrange(numpic - 1)()() As Integer
+    Dim manyplot(numpic - 1) As Boolean
+    Dim plotsort(numpic - 1)() As Integer
     Dim selp As Integer
-    Dim npen()() As Integer
-    Dim gmargin() As Integer
-    Dim pict As List(Of PictureBox)
-    Dim curve()() As Bitmap
-    Dim overpic() As Bitmap
+    Dim npen(numpic - 1)() As Integer
+    Dim gmargin(numpic - 1) As Integer
+    Dim pict As New List(Of PictureBox)
     Dim header As String
+    Dim tc0, ta0 As Double
+    Dim time(), tfwdcase(), tfwdcasedat() As Double
+    ' Samples per output cycle in the loss calculation.
+    Const nsamp1c As Integer = 100
+    ' Half the FFT length, a power of two: nsamp = 2 * fourienum.
+    Const fourienum As Integer = 128
+    Const lossfouriemag As Integer = 4
+    ' Samples kept for the graphs; Form2_Load halves it for a single point.
+    Dim nsampgraph As Integer = 2048
+    ' fo stays below fc / 4, with fc entered in kHz.
+    Const fcmag As Integer = 250
 
-    Private Sub Form2_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim w As Integer
         Dim h As Integer
         Dim sw, sh As Integer
@@ -141,7 +153,7 @@ Partial Public Class Form2
 
     End Function
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim pd = New PrintDocument()
         pd.DefaultPageSettings.Landscape = True
 
@@ -169,7 +181,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub picture_save(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picture_save(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim bm As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bm, New Rectangle(0, 0, Me.Width, Me.Height))
 
@@ -178,7 +190,7 @@ Partial Public Class Form2
         Dim filename As String
         dialog.Filter = "Bitmap(*.bmp)|*.bmp|TIFF(*.tif)|*.tif|JPEG(*.jpg)|*.jpg"
 
-        filename = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, "\"))
+        filename = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
         dialog.InitialDirectory = Form1.rstfolder
         If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'using "dialog.filename" below
@@ -190,19 +202,19 @@ Partial Public Class Form2
                 bm.Save(dialog.FileName, ImageFormat.Jpeg)
             End If
             ' The folder is stored without its trailing backslash.
-            Form1.rstfolder = Strings.Left(dialog.FileName, InStrRev(dialog.FileName, "\") - 1)
+            Form1.rstfolder = Strings.Left(dialog.FileName, InStrRev(dialog.FileName, IO.Path.DirectorySeparatorChar) - 1)
         End If
     End Sub
 
-    Private Sub csvfile_save(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub csvfile_save(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim fk As ArrayList = filesave("CSV-eliminator camma(*.csv)|*.csv|Text-eliminator tab(*.txt)|*.txt", "", Form1.rstfolder, "")
         ' filesave gives a status in item 0 (1 ends here, 2 is reported as an error), the path in
         ' item 1 and the writer in item 2.
         If fk(0) = 1 Then Exit Sub
         ' The folder is stored before the error check, so it changes even when the file could not
         ' be written.
-        Form1.rstfolder = Strings.Left(fk(1), InStrRev(fk(1), "\") - 1)
-        Dim filename As String = Strings.Left(fk(1), InStrRev(fk(1), "\") - 1)
+        Form1.rstfolder = Strings.Left(fk(1), InStrRev(fk(1), IO.Path.DirectorySeparatorChar) - 1)
+        Dim filename As String = Strings.Left(fk(1), InStrRev(fk(1), IO.Path.DirectorySeparatorChar) - 1)
         Dim pp As TextWriter
         If fk(0) = 2 Then
             MsgBox(Form1.msg(0)("filesave_error0") & fk(1) & Form1.msg(0)("filesave_error1"), MsgBoxStyle.Critical)
@@ -326,29 +338,29 @@ Partial Public Class Form2
         Me.Close()
     End Sub
 
-    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
         ' The index comes from pict, so this handler serves whichever of the three boxes raised
         ' it.
         Dim i = pict.IndexOf(sender)
         Call Graph.picpaint(e, plotsort(i), frame(i), curve(i), overpic(i), picrange(i), manyplot(i), gmargin(i))
     End Sub
 
-    Private Sub PictureBox1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.MouseEnter
         selp = -1
     End Sub
-    Private Sub PictureBox1_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox1_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
         Dim i = pict.IndexOf(sender)
         pic_mouse_down(i, e)
     End Sub
-    Private Sub PictureBox1_Move(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox1_Move(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
         Dim i = pict.IndexOf(sender)
         pic_mouse_move(i, e)
     End Sub
-    Private Sub PictureBox1_Up(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox1_Up(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp
         Dim i = pict.IndexOf(sender)
         pic_mouse_up(i, e)
     End Sub
-    Private Sub PictureBox1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.MouseLeave
         ' The tooltip is cleared only if selp was set since MouseEnter. The 300 ms sleep holds the
         ' UI thread before the tooltip goes.
         If selp = -1 Then Exit Sub
@@ -358,54 +370,54 @@ Partial Public Class Form2
     End Sub
 
 
-    Private Sub PictureBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PictureBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox2.Paint
         Dim i = pict.IndexOf(sender)
         Call Graph.picpaint(e, plotsort(i), frame(i), curve(i), overpic(i), picrange(i), manyplot(i), gmargin(i))
     End Sub
 
-    Private Sub PictureBox2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.MouseEnter
         selp = -1
     End Sub
-    Private Sub PictureBox2_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox2_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseDown
         Dim i = pict.IndexOf(sender)
         pic_mouse_down(i, e)
     End Sub
-    Private Sub PictureBox2_Move(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox2_Move(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
         Dim i = pict.IndexOf(sender)
         pic_mouse_move(i, e)
     End Sub
-    Private Sub PictureBox2_Up(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox2_Up(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
         Dim i = pict.IndexOf(sender)
         pic_mouse_up(i, e)
     End Sub
-    Private Sub PictureBox2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.MouseLeave
         If selp = -1 Then Exit Sub
         Thread.Sleep(300)
         ToolTip1.SetToolTip(sender, "")
         selp = -1
     End Sub
 
-    Private Sub PictureBox3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PictureBox3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox3.Paint
         Dim i = pict.IndexOf(sender)
         Call Graph.picpaint(e, plotsort(i), frame(i), curve(i), overpic(i), picrange(i), manyplot(i), gmargin(i))
     End Sub
 
-    Private Sub PictureBox3_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox3_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.MouseEnter
         selp = -1
     End Sub
-    Private Sub PictureBox3_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox3_Down(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox3.MouseDown
         Dim i = pict.IndexOf(sender)
         pic_mouse_down(i, e)
     End Sub
-    Private Sub PictureBox3_Move(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox3_Move(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox3.MouseMove
         Dim i = pict.IndexOf(sender)
         pic_mouse_move(i, e)
     End Sub
-    Private Sub PictureBox3_Up(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox3_Up(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox3.MouseUp
         Dim i = pict.IndexOf(sender)
         pic_mouse_up(i, e)
     End Sub
-    Private Sub PictureBox3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.MouseLeave
         If selp = -1 Then Exit Sub
         Thread.Sleep(300)
         ToolTip1.SetToolTip(sender, "")

@@ -1,31 +1,31 @@
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
-    Private data() As String
+    Private data(Form1.ndatcolumn - 1) As String
     Private cyclic As Boolean
     Private fo(), ic(), fc(), pf(), modr(), vcc(), modarm(), rgon(), rgoff() As Double
     Private igbtloss(), fwdloss(), iviloss(), ivdloss(), onloss(), offloss(), rrloss() As Double
     Private tigbt(), tfwd(), tcase(), tfin(), tigbtmax(), tfwdmax(), tcasemax(), tfinmax() As Double
     Private tigbtmin(), tfwdmin(), tcasemin(), tfinmin() As Double
 
-    Private axisrange()()()() As Integer
-    Private caprange()()()() As Integer
-    Private dpix()() As Integer
-    Private axistag()() As Boolean
-    Private logtag()() As Boolean
-    Private newrange()()() As Double
-    Private readplot() As Integer
+    Private axisrange(numpic - 1)()()() As Integer
+    Private caprange(numpic - 1)()()() As Integer
+    Private dpix(numpic - 1)() As Integer
+    Private axistag(numpic - 1)() As Boolean
+    Private logtag(numpic - 1)() As Boolean
+    Private newrange(numpic - 1)()() As Double
+    Private readplot(numpic - 1) As Integer
     Private sel() As Integer
-    Private mouserange()() As Integer
+    Private mouserange(1)() As Integer
     Private msdown As Boolean, mstime As Double
     Private reaxis As Boolean
 
-    Private plotname()() As String, plottips()() As String, unit()() As String
-    Private title()() As String
-    Private x()()()() As Double
-    Private addline()()() As String
+    Private plotname(numpic - 1)() As String, plottips(numpic - 1)() As String, unit(numpic - 1)() As String
+    Private title(numpic - 1)() As String
+    Private x(numpic - 1)()()() As Double
+    Private addline(numpic - 1)()() As String
 
-    Private frame(), curve()(), overpic() As Bitmap
+    Private frame(numpic - 1), curve(numpic - 1)(), overpic(numpic - 1) As Bitmap
 
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents Label33 As System.Windows.Forms.Label
@@ -228,7 +228,7 @@ Partial Public Class Form2
             pict(npic).Refresh()
         ElseIf msret(0) = 1 Then
             msdown = True
-            mstime = Timer
+            mstime = DateAndTime.Timer
             mouserange(0)(0) = e.X
             mouserange(1)(0) = e.Y
         ElseIf msret(0) = 2 Then

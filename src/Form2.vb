@@ -9,7 +9,7 @@ Partial Public Class Form2
     ''' in Form1.DataGridView1. Any input error or declined time warning closes the form and
     ''' leaves before the *dat fields are set.
     ''' </summary>
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i, j, k, n, l, l2, nc As Integer
         Dim counter, datcounter As Integer
@@ -215,7 +215,7 @@ Partial Public Class Form2
                 ElseIf Not IsNumeric(data(7)) And counter > 5 Then
                     tmp1 = 1
                 Else
-                    waveflag = dataread(tmp0, datmin(counter), datdefault(counter), 0)
+                    waveflag = vbfunction.dataread(tmp0, datmin(counter), datdefault(counter), 0)
                     ' In a sweep the first blank field (waveflag 1) becomes the swept variable
                     ' and holds 0 for now. Later blanks still raise the error. This relies on
                     ' blanknum being -1 on entry.
@@ -361,7 +361,7 @@ Partial Public Class Form2
                         tmp0 = 1
                     Else
                         tmp0 = grid(j + 1, datcounter).Value
-                        waveflag = dataread(tmp0, datmin(j), datdefault(j), 0)
+                        waveflag = vbfunction.dataread(tmp0, datmin(j), datdefault(j), 0)
                         If waveflag <> 0 Then
                             errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +
                                 CStr(datmin(j)) + "  -  " + CStr(datdefault(j))
@@ -429,7 +429,7 @@ Partial Public Class Form2
                 If IsNumeric(data(7)) Then
                     tmp0 = datboxes(j).Text
                     wave = headers(j + 8)
-                    waveflag = dataread(tmp0, datmin(j + 8), datdefault(j + 8), 0)
+                    waveflag = vbfunction.dataread(tmp0, datmin(j + 8), datdefault(j + 8), 0)
 
                     If waveflag <> 0 Then
                         errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +
@@ -487,7 +487,7 @@ Partial Public Class Form2
             tmp0 = datboxes(i).Text
 
             wave = datlabels(i).Text
-            waveflag = dataread(tmp0, lowerlimit, upperlimit, 0)
+            waveflag = vbfunction.dataread(tmp0, lowerlimit, upperlimit, 0)
             If waveflag <> 0 Then
 
                 errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +

@@ -849,7 +849,7 @@ Partial Public Class Graph
                     Dim posiratio(1) As Double
                     ' Timer counts seconds since midnight. A press held over 0.5 s snaps the
                     ' readout to the nearest data point.
-                    Dim longpress As Boolean = Timer - mstime > 0.5
+                    Dim longpress As Boolean = DateAndTime.Timer - mstime > 0.5
 
                     If longpress Then
                         Dim distance As Double = 10000

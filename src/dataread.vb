@@ -1274,4 +1274,17 @@ Partial Public Class dataread
     End Function
 
 
+    ''' <summary>
+    ''' Reads the module parameter file that vbfunction.crrandomdata wrote, for vbfunction.decode.
+    ''' Returns "" when the user cancels the retry, which makes readmodule close the program.
+    ''' </summary>
+    Shared Function mpara() As String
+        Dim m As Dictionary(Of String, String) = Form1.msg(0)
+        Dim file As String = IO.Path.Combine(Application.StartupPath, "system (never touch or erase)", "mpara.bin")
+        Dim fs As IO.FileStream = vbfunction.fscheck(file, {m("readpara_retry1"), m("readpara_retry2"), m("readpara_cancel")})
+        If fs Is Nothing Then Return ""
+        Dim sr As New IO.StreamReader(fs, System.Text.Encoding.ASCII)
+        mpara = sr.ReadToEnd()
+        sr.Close()
+    End Function
 End Class
