@@ -175,6 +175,8 @@ Partial Public Class Form1
         ' the current text, so the change event fires again.
         Label24.Text = "0"
         readmodule()
+        ' readmodule closes the window when the module data could not be read.
+        If IsDisposed Then Exit Sub
         Label24.Text = "-"
 
         'read status.bin

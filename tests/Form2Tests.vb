@@ -1,0 +1,103 @@
+<Collection("UI")>
+Public Class Form2Tests
+    Private Function Calculate(button As Func(Of Button)) As List(Of String)
+        Return Modal(Sub() button().PerformClick())
+    End Function
+
+    Private Function Result() As WindowsApplication1.Form2
+        Return OpenOf(Of WindowsApplication1.Form2)().LastOrDefault
+    End Function
+
+    <Fact>
+    Public Sub OnePointShowsLossesTemperaturesAndGraphs()
+        StartWith("BXM100-2V12")
+        Run(Sub() Main.TabControl1.SelectedTab = Main.TabPage2)
+        Assert.Empty(Calculate(Function() Main.Button3))
+        Run(Sub()
+                Dim f = Result()
+                Dim loss As Double = f.TextBox10.Text
+                Assert.InRange(loss, 10, 500)
+                Assert.Equal(loss, CDbl(f.TextBox11.Text) + CDbl(f.TextBox15.Text), 1)
+                Assert.True(CDbl(f.TextBox20.Text) > CDbl(f.TextBox26.Text))
+                Assert.True(CDbl(f.TextBox26.Text) > CDbl(f.TextBox28.Text))
+                Assert.Equal("40", f.TextBox30.Text)
+                Assert.Equal("35", f.TextBox3.Text)
+                Assert.NotNull(f.PictureBox1.Width)
+                Dim frame = CType(Field(f, "frame"), Bitmap())
+                Assert.All(frame, Sub(b) Assert.NotNull(b))
+                f.Close()
+                Main.RadioButton4.Checked = True
+            End Sub)
+        Assert.Empty(Calculate(Function() Main.Button3))
+        Run(Sub()
+                Dim f = Result()
+                Assert.Equal("90", f.TextBox26.Text)
+                Assert.Equal("", f.TextBox28.Text)
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SweepRunsOverTheBlankBoxAndRefusesWithoutOne()
+        StartWith("BXM100-2V12")
+        Run(Sub()
+                Main.TabControl1.SelectedTab = Main.TabPage2
+                Main.CheckBox1.Checked = True
+            End Sub)
+        Assert.Contains(Calculate(Function() Main.Button3), Function(t) t.Contains("Sweep parameter box"))
+        Run(Sub() Main.TextBox16.Text = "")
+        Calculate(Function() Main.Button3)
+        Run(Sub()
+                Dim f = Result()
+                Dim x = CType(Field(f, "x"), Double()()()())
+                Assert.Equal(51, x(0)(0)(0).Length)
+                Assert.Equal(x(0)(0)(0).Max, Math.Min(71, 80), 6)
+                Assert.StartsWith("Output current", CType(Field(f, "title"), String()())(0)(0))
+                f.Close()
+                Main.CheckBox1.Checked = False
+                Main.TextBox16.Text = "1000"
+            End Sub)
+        Assert.Contains(Calculate(Function() Main.Button3), Function(t) t.Contains("out of range"))
+    End Sub
+
+    Private Sub Profile(ParamArray rows As String()())
+        Run(Sub()
+                Main.TabControl1.SelectedTab = Main.TabPage4
+                For Each r In rows
+                    Main.Button10.PerformClick()
+                    Dim n = Main.DataGridView1.RowCount - 2
+                    For c = 0 To r.Length - 1
+                        If r(c) IsNot Nothing Then Main.DataGridView1(c + 1, n).Value = r(c)
+                    Next
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DynamicProfileCyclicAndOneShot()
+        StartWith("BXM100-2V12")
+        Profile({"0"}, {"1", Nothing, Nothing, "50"}, {"2", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "1"})
+        Assert.Empty(Calculate(Function() Main.Button19))
+        Run(Sub()
+                Dim f = Result()
+                Assert.True(CDbl(f.TextBox20.Text) > CDbl(f.TextBox26.Text))
+                Assert.True(CType(Field(f, "manyplot"), Boolean())(2))
+                f.Close()
+                Main.RadioButton9.Checked = True
+            End Sub)
+        Assert.Empty(Calculate(Function() Main.Button19))
+        Run(Sub() Result().Close())
+    End Sub
+
+    <Fact>
+    Public Sub DynamicProfileErrors()
+        StartWith("BXM100-2V12")
+        Profile({"0"})
+        Assert.Contains(Calculate(Function() Main.Button19), Function(t) t.Contains("more than 2"))
+        Profile({"2"}, {"1"})
+        Assert.Contains(Calculate(Function() Main.Button19), Function(t) t.Contains("smaller than previous"))
+        Run(Sub() Main.DataGridView1(1, 2).Value = "3")
+        Run(Sub() Main.DataGridView1(8, 1).Value = "4")
+        Assert.Contains(Calculate(Function() Main.Button19), Function(t) t.Contains("must be 1 or 2 or 3") Or t.Contains("out of range"))
+    End Sub
+End Class
