@@ -38,6 +38,24 @@ Public Class Form2Tests
     End Sub
 
     <Fact>
+    Public Sub SaveImageAndDataExportWriteTheirFiles()
+        StartWith("BXM100-2V12")
+        Run(Sub() Main.TabControl1.SelectedTab = Main.TabPage2)
+        Calculate(Function() Main.Button3)
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "igbtsim-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Modal(Sub() Result().Button1.PerformClick(), FileAnswer(IO.Path.Combine(dir, "r.bmp")))
+        Modal(Sub() Result().Button2.PerformClick(), FileAnswer(IO.Path.Combine(dir, "r.csv")))
+        Using b As New Bitmap(IO.Path.Combine(dir, "r.bmp"))
+            Assert.True(b.Width > 400)
+        End Using
+        Dim csv = IO.File.ReadAllText(IO.Path.Combine(dir, "r.csv"))
+        Assert.Contains("BXM100-2V12", csv)
+        Assert.Contains("Tj(IGBT)", csv)
+        Run(Sub() Result().Close())
+    End Sub
+
+    <Fact>
     Public Sub SweepRunsOverTheBlankBoxAndRefusesWithoutOne()
         StartWith("BXM100-2V12")
         Run(Sub()
