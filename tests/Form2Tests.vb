@@ -37,8 +37,16 @@ Public Class Form2Tests
             End Sub)
     End Sub
 
+    ''' <summary>The jobs the default printer has had, as CUPS lists them.</summary>
+    Private Function PrintJobs() As Integer
+        Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim n = p.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        p.WaitForExit()
+        Return n
+    End Function
+
     <Fact>
-    Public Sub SaveImageAndDataExportWriteTheirFiles()
+    Public Sub SaveImageDataExportAndPrintWriteTheirOutput()
         StartWith("BXM100-2V12")
         Run(Sub() Main.TabControl1.SelectedTab = Main.TabPage2)
         Calculate(Function() Main.Button3)
@@ -52,6 +60,15 @@ Public Class Form2Tests
         Dim csv = IO.File.ReadAllText(IO.Path.Combine(dir, "r.csv"))
         Assert.Contains("BXM100-2V12", csv)
         Assert.Contains("Tj(IGBT)", csv)
+        Dim jobs = PrintJobs()
+        Modal(Sub() Result().Button3.PerformClick(),
+              Function(d)
+                  Dim ok = Enumerate(d).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "OK")
+                  If d.Text <> "Print" Or ok Is Nothing Then Return False
+                  d.BeginInvoke(New Action(AddressOf ok.PerformClick))
+                  Return True
+              End Function)
+        Assert.Equal(jobs + 1, PrintJobs())
         Run(Sub() Result().Close())
     End Sub
 
