@@ -171,8 +171,6 @@ Partial Public Class Form2
         Me.DrawToBitmap(bm, New Rectangle(0, 0, Me.Width, Me.Height))
         Dim r As New RectangleF()
         r = e.Graphics.VisibleClipBounds
-        ' Mono's printer graphics report an empty clip; the page bounds the snapshot there.
-        If r.IsEmpty Then r = e.PageBounds
 
         ' The form snapshot is scaled to the printable area keeping its aspect ratio and placed at
         ' its top-left. Example: a 1000 by 700 form on a 1000 by 750 area prints 1000 by 700.
