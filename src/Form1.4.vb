@@ -444,6 +444,9 @@ Partial Public Class Form1
 
 
     Private Sub TabPage4_Enter(sender As Object, e As EventArgs) Handles TabPage4.Enter
+        ' Where the grid's row for new records drops the values set in it (Mono), a fresh grid gets
+        ' a first row of its own, which RowsAdded numbers and starts at time 0.
+        If dgv.Rows(0).IsNewRow AndAlso dgv(1, 0).Value Is Nothing Then dgv.Rows.Add()
         Try
             ' Any existing window is disposed first; a missing or already disposed one is ignored.
             f4.Dispose()

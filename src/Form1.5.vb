@@ -202,7 +202,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The .sv1 file holds the heatsink condition: up-down indices without index 2, ten text boxes,
-    ''' then four radio states. The load handler reads the same order.
+    ''' then four radio states. The load handler reads the same order and applies the radio states
+    ''' first.
     ''' </summary>
     Private Sub heatsinkcondition_save_Click(sender As Object, e As EventArgs) Handles Button14.Click
         Dim cl As ArrayList = filesave("binary(*.sv1)|*.sv1", "", svfolder, softname)
@@ -282,19 +283,27 @@ Partial Public Class Form1
             cxype(8) = TextBox11
             cxype(9) = TextBox2
             Dim tba() As TextBox = cxype
+            Dim idx(dud.Count - 1) As String, txt(tba.Count - 1) As String
             For i1 As Integer = 0 To dud.Count - 1
-                If i1 <> 2 Then dud(i1).SelectedIndex = CInt(tr.ReadLine)
+                If i1 <> 2 Then idx(i1) = tr.ReadLine
             Next
             For i1 As Integer = 0 To tba.Count - 1
-                tba(i1).Text = changetoeachregion(tr.ReadLine, decdot)
+                txt(i1) = tr.ReadLine
             Next
             ' Boolean.ToString writes "True" or "False", which VB converts back to Boolean on
-            ' assignment.
+            ' assignment. The radio states go first, as setting them resets the factors, which the
+            ' file's factors and values then replace.
             RadioButton5.Checked = tr.ReadLine
             RadioButton6.Checked = tr.ReadLine
             RadioButton12.Checked = tr.ReadLine
             RadioButton13.Checked = tr.ReadLine
             tr.Close()
+            For i1 As Integer = 0 To dud.Count - 1
+                If i1 <> 2 Then dud(i1).SelectedIndex = CInt(idx(i1))
+            Next
+            For i1 As Integer = 0 To tba.Count - 1
+                tba(i1).Text = changetoeachregion(txt(i1), decdot)
+            Next
         End If
     End Sub
 

@@ -169,8 +169,10 @@ Partial Public Class Form2
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Dim bm As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bm, New Rectangle(0, 0, Me.Width, Me.Height))
+        drawchildren(bm, Me)
         Dim r As New RectangleF()
         r = e.Graphics.VisibleClipBounds
+        If r.IsEmpty Then r = e.MarginBounds
 
         ' The form snapshot is scaled to the printable area keeping its aspect ratio and placed at
         ' its top-left. Example: a 1000 by 700 form on a 1000 by 750 area prints 1000 by 700.
@@ -181,9 +183,29 @@ Partial Public Class Form2
 
     End Sub
 
+    ' Under Mono, DrawToBitmap paints a control without its child controls, so they are drawn onto
+    ' bm here, back to front, each at its place in the window. On Windows they are already there.
+    Private Sub drawchildren(ByVal bm As Bitmap, ByVal parent As Control)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        For i As Integer = parent.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = parent.Controls(i)
+            If c.Visible And c.Width > 0 And c.Height > 0 Then
+                Dim cb As New Bitmap(c.Width, c.Height)
+                c.DrawToBitmap(cb, New Rectangle(0, 0, c.Width, c.Height))
+                Dim p As Point = Me.PointToClient(parent.PointToScreen(c.Location))
+                p.Offset(Me.PointToScreen(Point.Empty).X - Me.Left, Me.PointToScreen(Point.Empty).Y - Me.Top)
+                Using g As Graphics = Graphics.FromImage(bm)
+                    g.DrawImage(cb, p)
+                End Using
+                drawchildren(bm, c)
+            End If
+        Next
+    End Sub
+
     Private Sub picture_save(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim bm As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bm, New Rectangle(0, 0, Me.Width, Me.Height))
+        drawchildren(bm, Me)
 
         'compatible with XP
         Dim dialog As New System.Windows.Forms.SaveFileDialog()
@@ -236,10 +258,7 @@ Partial Public Class Form2
             cammatab = ";"
         End If
 
-        ' header is a field and is rewritten here, so after one comma-separated export it no
-        ' longer holds tabs, and every later export writes whatever separators it then holds.
-        If (csvtab) Then header = header.Replace(Chr(9), cammatab)
-        pp.WriteLine(header)
+        pp.WriteLine(header.Replace(Chr(9), cammatab))
 
         Dim pp03(nsamp - 1) As Double
         Dim i As Integer

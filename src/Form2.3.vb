@@ -58,10 +58,10 @@ Partial Public Class Form2
         With Form1
             Dim labelx As Label() = {.Label29, .Label30, .Label31, .Label32, .Label33, .Label34, .Label35, .Label36}
             Dim labelu As Label() = {.Label37, .Label39, .Label40, .Label40, .Label40, .Label43, .Label44, .Label45}
-            ' For caltag 2, the x axis of the first two charts shows the swept parameter chosen by
+            ' For caltag 2, the x axis of all three charts shows the swept parameter chosen by
             ' blanknum. For blanknum 3 and 4 the title gets no unit and unit stays empty.
             If caltag = 2 Then
-                For i As Integer = 0 To 1
+                For i As Integer = 0 To 2
                     Me.title(i)(0) = labelx(blanknum).Text
                     Dim units As String = ""
                     If (blanknum <> 3) And (blanknum <> 4) Then

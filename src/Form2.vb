@@ -1616,11 +1616,6 @@ Partial Public Class Form2
                 digits = IIf(resvalue(i) < 0.001 Or resvalue(i) >= 10000, 2, 3)
                 resultboxes(i + 9).Text = numdisp(resvalue(i), digits)
 
-                ' With a fixed case temperature, fin and ta0 are not shown.
-                If i = 17 And Not calhsink Then
-                    Exit For
-                End If
-
                 header = header + datlabels(i).Text + vbTab
                 header = header + CStr(resvalue(i)) + vbCr
 
@@ -1631,6 +1626,10 @@ Partial Public Class Form2
                     header += "FWD" + vbCr
                 End If
 
+                ' With a fixed case temperature, fin and ta0 are not shown.
+                If i = 17 And Not calhsink Then
+                    Exit For
+                End If
             Next
 
             'グループ１の設定

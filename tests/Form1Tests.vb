@@ -88,6 +88,9 @@ Public Class Form1Tests
                 Assert.Equal(rth1 * 1.5, CDbl(Main.TextBox4.Text), 3)
                 Main.DomainUpDown4.SelectedIndex = 160
                 Assert.Equal(0.1, CDbl(Main.TextBox2.Text), 6)
+            End Sub)
+        Modal(Sub() Main.Button14.PerformClick(), FileAnswer(IO.Path.Combine(temp, "default.sv1")))
+        Run(Sub()
                 Main.RadioButton5.Checked = True
                 Assert.False(Main.TextBox4.ReadOnly)
                 Main.TextBox4.Text = "1" : Main.TextBox5.Text = "2" : Main.TextBox6.Text = "3" : Main.TextBox7.Text = "4"
@@ -101,6 +104,12 @@ Public Class Form1Tests
                 Assert.Equal("10", Main.TextBox3.Text)
                 Assert.True(Main.RadioButton5.Checked)
                 Assert.Equal(temp, Main.svfolder)
+            End Sub)
+        Modal(Sub() Main.Button13.PerformClick(), FileAnswer(IO.Path.Combine(temp, "default.sv1")))
+        Run(Sub()
+                Assert.True(Main.RadioButton6.Checked)
+                Assert.Equal(1.5, CDbl(Main.TextBox4.Text) / rth1, 2)
+                Assert.Equal(0.1, CDbl(Main.TextBox2.Text), 6)
             End Sub)
     End Sub
 

@@ -33,6 +33,7 @@ Public Class Form2Tests
                 Dim f = Result()
                 Assert.Equal("90", f.TextBox26.Text)
                 Assert.Equal("", f.TextBox28.Text)
+                Assert.Matches(Text.RegularExpressions.Regex.Escape(f.Label29.Text) & "\t[^\t\r\n]+\r(?!\n)", CStr(Field(f, "header")))
                 f.Close()
             End Sub)
     End Sub
@@ -54,12 +55,21 @@ Public Class Form2Tests
         IO.Directory.CreateDirectory(dir)
         Modal(Sub() Result().Button1.PerformClick(), FileAnswer(IO.Path.Combine(dir, "r.bmp")))
         Modal(Sub() Result().Button2.PerformClick(), FileAnswer(IO.Path.Combine(dir, "r.csv")))
+        Modal(Sub() Result().Button2.PerformClick(), FileAnswer(IO.Path.Combine(dir, "r.txt")))
+        Dim graph = Run(Function() New Rectangle(Result().PointToClient(Result().PictureBox1.PointToScreen(Point.Empty)), Result().PictureBox1.Size))
         Using b As New Bitmap(IO.Path.Combine(dir, "r.bmp"))
-            Assert.True(b.Width > 400)
+            Dim colours As New HashSet(Of Integer)
+            For x = graph.Left To graph.Right - 1 Step 3
+                colours.Add(b.GetPixel(x, graph.Top + graph.Height \ 2).ToArgb)
+            Next
+            Assert.True(colours.Count > 2)
         End Using
         Dim csv = IO.File.ReadAllText(IO.Path.Combine(dir, "r.csv"))
         Assert.Contains("BXM100-2V12", csv)
         Assert.Contains("Tj(IGBT)", csv)
+        Assert.Contains("module type" & vbTab & "BXM100-2V12", IO.File.ReadAllText(IO.Path.Combine(dir, "r.txt")))
+        Dim pdfs = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim since = Now
         Dim jobs = PrintJobs()
         Modal(Sub() Result().Button3.PerformClick(),
               Function(d)
@@ -69,6 +79,14 @@ Public Class Form2Tests
                   Return True
               End Function)
         Assert.Equal(jobs + 1, PrintJobs())
+        Dim page As IO.FileInfo = Nothing
+        For i = 1 To 100
+            page = If(IO.Directory.Exists(pdfs), New IO.DirectoryInfo(pdfs).GetFiles("*.pdf").Where(Function(p) p.LastWriteTime >= since.AddSeconds(-1)).FirstOrDefault, Nothing)
+            If page IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Threading.Thread.Sleep(500)
+        Assert.Contains("/Image", IO.File.ReadAllText(page.FullName))
         Run(Sub() Result().Close())
     End Sub
 
@@ -87,7 +105,7 @@ Public Class Form2Tests
                 Dim x = CType(Field(f, "x"), Double()()()())
                 Assert.Equal(51, x(0)(0)(0).Length)
                 Assert.Equal(x(0)(0)(0).Max, Math.Min(71, 80), 6)
-                Assert.StartsWith("Output current", CType(Field(f, "title"), String()())(0)(0))
+                Assert.All(CType(Field(f, "title"), String()()), Sub(t) Assert.StartsWith("Output current", t(0)))
                 f.Close()
                 Main.CheckBox1.Checked = False
                 Main.TextBox16.Text = "1000"
@@ -111,6 +129,12 @@ Public Class Form2Tests
     <Fact>
     Public Sub DynamicProfileCyclicAndOneShot()
         StartWith("BXM100-2V12")
+        Run(Sub() Main.TabControl1.SelectedTab = Main.TabPage4)
+        Run(Sub()
+                Dim g = Main.DataGridView1
+                Assert.Equal({"1", "0"}, {CStr(g(0, 0).Value), CStr(g(1, 0).Value)})
+                Assert.True(g(1, 0).ReadOnly)
+            End Sub)
         Profile({"0"}, {"1", Nothing, Nothing, "50"}, {"2", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "1"})
         Assert.Empty(Calculate(Function() Main.Button19))
         Run(Sub()
