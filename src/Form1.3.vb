@@ -252,7 +252,7 @@ Partial Public Class Form1
             allclear()
 
             'dud set 100%
-            Dim dudinit() As Integer = {180, 180, 12}
+            Dim dudinit() As Integer = {180, 180, 12, 180}
             For j = 0 To dudinit.Count - 1
                 dud(j).SelectedIndex = dudinit(j)
             Next
@@ -351,7 +351,7 @@ Partial Public Class Form1
             'change "."into"," by different region		
             For c = 0 To ntype - 1
                 For d = 0 To ndatcolumn - 1
-                    If 3 < d Or d < ndatcolumn - 2 Then
+                    If 3 < d And d < ndatcolumn - 2 Then
                         If decdot = True Then
                             data(c * ndatcolumn + d) = data(c * ndatcolumn + d).Replace(",", ".")
                         Else

@@ -194,11 +194,11 @@ Partial Public Class Form1
             xIE.Visible = True
             xIE.Navigate(weburl)
             ' ReadyState 4 is the complete state. This loop blocks the UI thread until the page
-            ' loads. Any COM failure is swallowed, so nothing opens and no message is shown.
+            ' loads. A COM failure is shown in a message box.
             Do While xIE.ReadyState <> 4 : Thread.Sleep(100) : Loop
             Thread.Sleep(500)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub

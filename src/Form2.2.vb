@@ -179,6 +179,7 @@ Partial Public Class Form2
         If (Me.Height / Me.Width > r.Height / r.Width) Then r.Width = (r.Height * Me.Width / Me.Height) Else r.Height = r.Width * Me.Height / Me.Width
 
         e.Graphics.DrawImage(bm, r)
+        bm.Dispose()
         e.HasMorePages = False
 
     End Sub
@@ -226,6 +227,7 @@ Partial Public Class Form2
             ' The folder is stored without its trailing backslash.
             Form1.rstfolder = Strings.Left(dialog.FileName, InStrRev(dialog.FileName, IO.Path.DirectorySeparatorChar) - 1)
         End If
+        bm.Dispose()
     End Sub
 
     Private Sub csvfile_save(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -285,12 +285,14 @@ Partial Public Class Form2
     End Sub
     Private Sub ClearCoordinateDisplayToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearCoordinateDisplayToolStripMenuItem.Click
         ' A new, empty bitmap discards every drawn coordinate readout.
+        If overpic(sel(0)) IsNot Nothing Then overpic(sel(0)).Dispose()
         overpic(sel(0)) = New Bitmap(pict(sel(0)).Width, pict(sel(0)).Height)
         pict(sel(0)).Refresh()
     End Sub
     Private Sub PlotFullRangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlotFullRangeToolStripMenuItem.Click
         ' Clearing both axistag flags drops the zoomed axis ranges before the redraw.
         axistag(sel(0)) = {False, False}
+        If overpic(sel(0)) IsNot Nothing Then overpic(sel(0)).Dispose()
         overpic(sel(0)) = New Bitmap(pix(0), pix(1))
         graphredraw(sel(0))
         pict(sel(0)).Refresh()

@@ -343,10 +343,14 @@ Partial Public Class Form2
                 If (IsNumeric(grid(8, datcounter).Value) AndAlso CDbl(grid(8, datcounter).Value) = 2) And
                     (datcounter = 0 OrElse (IsNumeric(grid(8, datcounter - 1).Value) AndAlso CDbl(grid(8, datcounter - 1).Value) = 2)) Then
                     datdefault(5) = 1.155
+                Else
+                    datdefault(5) = 1
                 End If
                 If (IsNumeric(grid(8, datcounter).Value) AndAlso CDbl(grid(8, datcounter).Value) = 1) And
                     (datcounter = 0 OrElse (IsNumeric(grid(8, datcounter - 1).Value) AndAlso CDbl(grid(8, datcounter - 1).Value) = 1)) Then
-                    datdefault(2) *= Sqrt(2)
+                    datdefault(3) = Min(CDbl(data(9)), CDbl(data(64))) * Sqrt(2)
+                Else
+                    datdefault(3) = Min(CDbl(data(9)), CDbl(data(64)))
                 End If
 
                 For j = 0 To 7
@@ -1219,7 +1223,7 @@ Partial Public Class Form2
             totaltime = esttime * restcount
             If asked = 0 And totaltime > 5 Then
                 If MsgBox(msg(0)("calc_time0") +
-                            esttime.ToString("F2") +
+                            totaltime.ToString("F2") +
                             "[sec]" + msg(0)("calc_time1"), MsgBoxStyle.YesNo) = vbNo Then
                     Close()
                     Exit Sub

@@ -18,7 +18,7 @@ Public Class Form8
             xIE.Navigate(searchurl & "?q=" & Uri.EscapeDataString(mname))
             Do While xIE.ReadyState <> 4 : Thread.Sleep(100) : Loop
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 End Class

@@ -209,6 +209,7 @@ Partial Public Class Graph
             intplist(1)(nn) = intplist(0)(nn)
             intplist(2)(nn) = -Int(-g.MeasureString(intplist(0)(nn), font, 1000).Width)
         Next
+        g.Dispose() : bit.Dispose() : font.Dispose()
         Return intplist
     End Function
     Public Shared Function rangecalclog(x As Double()(), ByRef newrange As Double(), axistag As Boolean, pix As Integer) As String()()
@@ -344,7 +345,7 @@ Partial Public Class Graph
                 Else
                     savemax = newrange(0)
                 End If
-                intplist(0).Add(vbfunction.numdisp(savemax, digit(savemax, intplist(1)(intplist(1).Count - 1))))
+                intplist(0).Add(vbfunction.numdisp(savemax, digit(savemax, intplist(0)(intplist(0).Count - 1))))
                 intplist(1).Add(Math.Log10(savemax))
                 intplist(2).Add(-Int(-g.MeasureString(intplist(0)(intplist(0).Count - 1), font, 1000).Width))
             Else
@@ -373,13 +374,14 @@ Partial Public Class Graph
                     Else
                         savemax = newrange(0)
                     End If
-                    intplist(0).Add(vbfunction.numdisp(savemax, digit(savemax, intplist(1)(intplist(1).Count - 1))))
+                    intplist(0).Add(vbfunction.numdisp(savemax, digit(savemax, intplist(0)(intplist(0).Count - 1))))
                     intplist(1).Add(Math.Log10(savemax))
                     intplist(2).Add(-Int(-g.MeasureString(intplist(0)(intplist(0).Count - 1), font, 1000).Width))
                 End If
             End If
         End If
 
+        g.Dispose() : bit.Dispose() : font.Dispose()
         Return {intplist(0).ToArray(), intplist(1).ToArray(), intplist(2).ToArray()}
     End Function
     ''' <summary>
@@ -558,8 +560,8 @@ Partial Public Class Graph
                     If j = 0 Then
                         ykeepx = CInt((amari - scalex1) * (r1) / (scalex2 - scalex1)) + frameleft
                         g.DrawLine(pred, ykeepx, frametop, ykeepx, frametop + r2)
-                        Dim gw As Integer = -Int(-g.MeasureString(addline(j)(1), font2, 1000).Width)
-                        If ykeepx < r1 / 2 Then
+                        Dim gw As Integer = -Int(-g.MeasureString(addline(j)(0), font2, 1000).Width)
+                        If ykeepx - frameleft > r1 / 2 Then
                             g.DrawString(addline(j)(0), font2, Brushes.Red, ykeepx - gw, frametop)
                         Else
                             g.DrawString(addline(j)(0), font2, Brushes.Red, ykeepx, frametop)
@@ -579,8 +581,9 @@ Partial Public Class Graph
 
             End If
         Next
-
-
+        g.Dispose() : font.Dispose() : font2.Dispose() : font3.Dispose()
+        For Each p In penp : p.Dispose() : Next
+        axis.Dispose() : gpen.Dispose() : pred.Dispose()
     End Sub
 
     ''' <summary>
@@ -797,9 +800,11 @@ Partial Public Class Graph
             ' A drag rectangle counts only when it exceeds 1/20 of the plot in both directions.
             ' reaxis then makes the mouse-up zoom to it.
             If width > dpix(0) / 20 And high > dpix(1) / 20 Then
+                If overpic IsNot Nothing Then overpic.Dispose()
                 overpic = New Bitmap(pix(0), pix(1))
                 Dim gx = Graphics.FromImage(overpic)
                 gx.DrawRectangle(Pens.Black, mx, my, width, high)
+                gx.Dispose()
                 reaxis = True
                 Return True
             End If
@@ -903,6 +908,7 @@ Partial Public Class Graph
                         ghx.DrawString(ya, font, Brushes.Black, rx + 3, e.Y + goh)
                         ghx.DrawLine(pelk, e.X - 10, e.Y, e.X + 10, e.Y)
                         ghx.DrawLine(pelk, e.X, e.Y - 10, e.X, e.Y + 10)
+                        pelk.Dispose()
                     Else
                         Dim RGBc = {RGB(255, 0, 0), RGB(0, 0, 255), _
                                  RGB(0, 255, 0), RGB(0, 255, 255), _
@@ -925,8 +931,9 @@ Partial Public Class Graph
                         ghx.DrawString(ya, font, Brushc(npen(idx(0)) Mod 5), rx + 3, Epy + goh)
                         ghx.DrawLine(peny(npen(idx(0)) Mod 5), Epx - 10, Epy, Epx + 10, Epy)
                         ghx.DrawLine(peny(npen(idx(0)) Mod 5), Epx, Epy - 10, Epx, Epy + 10)
-
+                        For Each p In peny : p.Dispose() : Next
                     End If
+                    ghx.Dispose() : font.Dispose()
                     ' Copies "x<Tab>y" for pasting into a spreadsheet.
                     Clipboard.SetDataObject(CStr(ix) + vbTab + CStr(iy))
                     result = {True, False}

@@ -108,7 +108,8 @@ Public Class dgvhandle
             ' Tiles the clip over the selection with Mod. A 1x2 clip across 4 columns writes a, b,
             ' a, b.
             For i = 0 To crcopy(0).Count - 1
-                If Not mask OrElse areaArray((crcopy(0)(i) - crcopy(2)(0)) Mod numcolpaste, (crcopy(1)(i) - crcopy(2)(2)) Mod numrowpaste) Then
+                If (Not mask OrElse areaArray((crcopy(0)(i) - crcopy(2)(0)) Mod numcolpaste, (crcopy(1)(i) - crcopy(2)(2)) Mod numrowpaste)) AndAlso
+                    (crcopy(0)(i) - crcopy(2)(0)) Mod numcolpaste < clip((crcopy(1)(i) - crcopy(2)(2)) Mod numrowpaste).Count Then
                     dgv(crcopy(0)(i), crcopy(1)(i)).Value = clip((crcopy(1)(i) - crcopy(2)(2)) Mod numrowpaste)((crcopy(0)(i) - crcopy(2)(0)) Mod numcolpaste)
                 End If
             Next
@@ -169,7 +170,7 @@ Public Class dgvhandle
         Next
         For j = 0 To numrowinput - 1
             For i = 0 To dgv.ColumnCount - 1
-                If Not mask OrElse areaArray(i Mod numcolpaste, j Mod numrowpaste) Then
+                If (Not mask OrElse areaArray(i Mod numcolpaste, j Mod numrowpaste)) AndAlso i Mod numcolpaste < clip(j Mod numrowpaste).Count Then
                     dgv(i, j + aa(2)(2)).Value = clip(j Mod numrowpaste)(i Mod numcolpaste)
                 End If
             Next

@@ -159,7 +159,7 @@ Public Class vbfunction
             Else
                 dataread = 2
             End If
-        ElseIf index = 1 Then
+        ElseIf index = 1 Or index = 2 Then
             dataread = 0
         Else
             If CDbl(value) < lowlim Or uplim < CDbl(value) Then

@@ -185,6 +185,21 @@ Public Class Form1Tests
                 Assert.Equal("2", CStr(Main.DataGridView1(1, 1).Value))
                 Assert.Equal(2, Main.drivecon(0).Length)
             End Sub)
+        ' Clipboard lines of unequal length: a short line leaves the cells it lacks as they were.
+        Run(Sub()
+                Dim g = Main.DataGridView1
+                Clipboard.SetText("7" & vbTab & "8" & vbCrLf & "9")
+                g.ClearSelection()
+                For Each c In {g(2, 0), g(3, 0), g(2, 1), g(3, 1)} : c.Selected = True : Next
+                Dim kept = CStr(g(3, 1).Value)
+                Main.PasteToolStripMenuItem.PerformClick()
+                Assert.Equal({"7", "8", "9", kept}, {g(2, 0), g(3, 0), g(2, 1), g(3, 1)}.Select(Function(c) CStr(c.Value)))
+                g.ClearSelection()
+                g(2, 1).Selected = True
+                Main.InsertCopyToolStripMenuItem.PerformClick()
+                Assert.Equal(5, g.RowCount)
+                Assert.Equal({"8", "7", "8", "9", Nothing}, {g(1, 1), g(2, 1), g(3, 1), g(2, 2), g(3, 2)}.Select(Function(c) CStr(c.Value)))
+            End Sub)
     End Sub
 
     <Fact>

@@ -158,5 +158,14 @@ Public Class Form2Tests
         Run(Sub() Main.DataGridView1(1, 2).Value = "3")
         Run(Sub() Main.DataGridView1(8, 1).Value = "4")
         Assert.Contains(Calculate(Function() Main.Button19), Function(t) t.Contains("must be 1 or 2 or 3") Or t.Contains("out of range"))
+
+        ' Between two DC rows the current may reach root two times its limit (71 Arms), beyond
+        ' them not: only row 3 is refused.
+        StartWith("BXM100-2V12")
+        Profile({"0", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "1"}, {"1", Nothing, Nothing, "90", Nothing, Nothing, Nothing, "1"},
+                {"2", Nothing, Nothing, "90", Nothing, Nothing, Nothing, "2"})
+        Dim texts = Calculate(Function() Main.Button19)
+        Assert.Contains(texts, Function(t) t.Contains("#3") And t.Contains("out of range"))
+        Assert.DoesNotContain(texts, Function(t) t.Contains("#2"))
     End Sub
 End Class
