@@ -340,17 +340,16 @@ Partial Public Class Form2
                     datmin(2) = CDbl(grid(2, datcounter).Value) / fcmag
                 End If
 
+                ' Each row starts from the plain modr and current limits.
+                datdefault(5) = 1
+                datdefault(3) = Min(CDbl(data(9)), CDbl(data(64)))
                 If (IsNumeric(grid(8, datcounter).Value) AndAlso CDbl(grid(8, datcounter).Value) = 2) And
                     (datcounter = 0 OrElse (IsNumeric(grid(8, datcounter - 1).Value) AndAlso CDbl(grid(8, datcounter - 1).Value) = 2)) Then
                     datdefault(5) = 1.155
-                Else
-                    datdefault(5) = 1
                 End If
                 If (IsNumeric(grid(8, datcounter).Value) AndAlso CDbl(grid(8, datcounter).Value) = 1) And
                     (datcounter = 0 OrElse (IsNumeric(grid(8, datcounter - 1).Value) AndAlso CDbl(grid(8, datcounter - 1).Value) = 1)) Then
-                    datdefault(3) = Min(CDbl(data(9)), CDbl(data(64))) * Sqrt(2)
-                Else
-                    datdefault(3) = Min(CDbl(data(9)), CDbl(data(64)))
+                    datdefault(3) *= Sqrt(2)
                 End If
 
                 For j = 0 To 7
