@@ -632,6 +632,7 @@ Partial Public Class Graph
             Next
 
             ' A fresh overlay clears any zoom rectangle or readout from before the redraw.
+            If overpic IsNot Nothing Then overpic.Dispose()
             overpic = New Bitmap(pix(0), pix(1))
             framedraw(pix, newrange, intp, title, plotname, npen, logtag, addline, caprange, axisrange, picrange, dpix, frame, gmargin)
 
