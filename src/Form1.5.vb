@@ -215,7 +215,6 @@ Partial Public Class Form1
             ' The folder is remembered before the error check, so even a failed save keeps it for
             ' the next dialog.
             svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
-            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             If cl(0) = 2 Then
                 MsgBox(msg(0)("filesave_error0") & cl(1) & msg(0)("filesave_error1"), MsgBoxStyle.Critical)
                 Exit Sub
@@ -255,7 +254,6 @@ Partial Public Class Form1
 
     Private Sub heatsinkcondition_load_Click(sender As Object, e As EventArgs) Handles Button13.Click
         Dim cl As ArrayList = fileload("binary(*.sv1)|*.sv1", "", svfolder, softname)
-        Dim ni As Boolean
         Dim msg2 As String
         If cl(0) = 1 Then
             Exit Sub
@@ -317,7 +315,6 @@ Partial Public Class Form1
             Exit Sub
         Else
             svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
-            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             If cl(0) = 2 Then
                 MsgBox(msg(0)("filesave_error0") & cl(1) & msg(0)("filesave_error1"), MsgBoxStyle.Critical)
                 Exit Sub
@@ -358,7 +355,6 @@ Partial Public Class Form1
 
     Private Sub static_load_load_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Dim cl As ArrayList = fileload("binary(*.sv2)|*.sv2", "", svfolder, softname)
-        Dim ni As Boolean
         Dim msg2 As String
         If cl(0) = 1 Then
             Exit Sub
@@ -418,7 +414,6 @@ Partial Public Class Form1
             Exit Sub
         Else
             svfolder = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
-            Dim fd As String = Strings.Left(cl(1), InStrRev(cl(1), IO.Path.DirectorySeparatorChar) - 1)
             If cl(0) = 2 Then
                 MsgBox(msg(0)("filesave_error0") & cl(1) & msg(0)("filesave_error1"), MsgBoxStyle.Critical)
                 Exit Sub

@@ -67,11 +67,11 @@ Partial Public Class Form2
         Dim w As Integer
         Dim h As Integer
         Dim sw, sh As Integer
-        Dim w1, w2, w3, h1, h2, h3 As Integer
+        Dim w1, w2, h1, h2 As Integer
         Dim gg() As GroupBox
         Dim gx(), gy() As Integer, i, j As Integer
         Dim bb() As Button
-        Dim k, l As Integer
+        Dim k As Integer
 
         ' pict is filled on the first resize. Its order gives each picture box the index used into
         ' plotsort, frame, curve and the other per-graph arrays.
@@ -170,8 +170,7 @@ Partial Public Class Form2
         Dim bm As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bm, New Rectangle(0, 0, Me.Width, Me.Height))
         drawchildren(bm, Me)
-        Dim r As New RectangleF()
-        r = e.Graphics.VisibleClipBounds
+        Dim r As RectangleF = e.Graphics.VisibleClipBounds
         If r.IsEmpty Then r = e.MarginBounds
 
         ' The form snapshot is scaled to the printable area keeping its aspect ratio and placed at
@@ -210,10 +209,8 @@ Partial Public Class Form2
 
         'compatible with XP
         Dim dialog As New System.Windows.Forms.SaveFileDialog()
-        Dim filename As String
         dialog.Filter = "Bitmap(*.bmp)|*.bmp|TIFF(*.tif)|*.tif|JPEG(*.jpg)|*.jpg"
 
-        filename = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
         dialog.InitialDirectory = Form1.rstfolder
         If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'using "dialog.filename" below
@@ -238,7 +235,6 @@ Partial Public Class Form2
         ' The folder is stored before the error check, so it changes even when the file could not
         ' be written.
         Form1.rstfolder = Strings.Left(fk(1), InStrRev(fk(1), IO.Path.DirectorySeparatorChar) - 1)
-        Dim filename As String = Strings.Left(fk(1), InStrRev(fk(1), IO.Path.DirectorySeparatorChar) - 1)
         Dim pp As TextWriter
         If fk(0) = 2 Then
             MsgBox(Form1.msg(0)("filesave_error0") & fk(1) & Form1.msg(0)("filesave_error1"), MsgBoxStyle.Critical)
@@ -262,11 +258,7 @@ Partial Public Class Form2
 
         pp.WriteLine(header.Replace(Chr(9), cammatab))
 
-        Dim pp03(nsamp - 1) As Double
         Dim i As Integer
-        For i = 0 To nsamp - 1
-            pp03(i) = t1cycle * i / nsamp
-        Next i
         ' yy and cap share indices: 0 is time, 1 to 7 are losses, 8 to 19 are temperatures, and 20
         ' to 28 are the operating conditions in Label1 to Label9 order. Reordering one list
         ' without the other mislabels columns.
@@ -274,7 +266,6 @@ Partial Public Class Form2
             rrlossdat, tigbtdat, tfwddat, tcasedat, tfindat, tigbtmaxdat, tfwdmaxdat, tcasemaxdat, tfinmaxdat, _
             tigbtmindat, tfwdmindat, tcasemindat, tfinmindat, fodat, fcdat, icdat, pfdat, modrdat, vccdat, _
             rgondat, rgoffdat, modarmdat}
-        Dim csv() As Double
         ' curvenum(i) picks the caption key for column i. Under caltag 1 with more than average
         ' temperatures, columns 8 to 11 take keys 4, 7, 10 and 13 instead of 0 to 3.
         Dim curvenum As Integer() = {0, 16, 17, 18, 19, 20, 21, 22, 0, 1, 2, 3, 5, 8, 11, 14, 6, 9, 12, 15}

@@ -69,8 +69,6 @@ Public Class Form4
         Next
         '軸一全メモリの最大値，最小値（TRUEであれば固定FALSEであれば変動），軸タイトル
         title(0)(0) = Form1.msg(0)("form4_time")
-        Dim data As Integer '行数
-        data = Form1.drivecon(0).Count
         manyplot(0) = True
         gmargin(0) = 2
 

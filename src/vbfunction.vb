@@ -81,7 +81,6 @@ Public Class vbfunction
         Dim m, n As Integer
         Dim h, w As Double
         For m = 0 To Form1.confidential - 1
-            Dim sname As String()()() = Form1.allctrname
             msg(m) = New Dictionary(Of String, String)
             For n = 0 To Form1.allmsg(m)(nform)(0).Count - 1
                 ' Add throws if a message name repeats within one form.
