@@ -109,10 +109,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Form1_Unload(sender As Object, e As EventArgs) Handles Me.FormClosing
         ' Keeps the trailing "\", so the file name can be appended directly.
-        Dim a As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
+        Dim exedir As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
         Dim tw As TextWriter
         Try
-            tw = My.Computer.FileSystem.OpenTextFileWriter(a & "system (never touch or erase)\status.bin", False, Encoding.Default)
+            tw = My.Computer.FileSystem.OpenTextFileWriter(exedir & "system (never touch or erase)\status.bin", False, Encoding.Default)
         Catch ex As Exception
             Exit Sub
         End Try
@@ -220,19 +220,18 @@ Partial Public Class Form1
                 Exit Sub
             End If
             Dim tw As TextWriter = cl(2)
-            Dim cxype(9) As System.Windows.Forms.TextBox
-            cxype(0) = TextBox3
-            cxype(1) = TextBox4
-            cxype(2) = TextBox5
-            cxype(3) = TextBox6
-            cxype(4) = TextBox7
-            cxype(5) = TextBox8
-            cxype(6) = TextBox9
-            cxype(7) = TextBox10
-            cxype(8) = TextBox11
-            cxype(9) = TextBox2
+            Dim tba(9) As System.Windows.Forms.TextBox
+            tba(0) = TextBox3
+            tba(1) = TextBox4
+            tba(2) = TextBox5
+            tba(3) = TextBox6
+            tba(4) = TextBox7
+            tba(5) = TextBox8
+            tba(6) = TextBox9
+            tba(7) = TextBox10
+            tba(8) = TextBox11
+            tba(9) = TextBox2
 
-            Dim tba() As TextBox = cxype
             For i1 As Integer = 0 To dud.Count - 1
                 ' Index 2 belongs to the dynamic-load condition in the .sv3 file, so it is left
                 ' out here and on load.
@@ -269,18 +268,17 @@ Partial Public Class Form1
                 Exit Sub
             End If
             Dim tr As TextReader = cl(2)
-            Dim cxype(9) As System.Windows.Forms.TextBox
-            cxype(0) = TextBox3
-            cxype(1) = TextBox4
-            cxype(2) = TextBox5
-            cxype(3) = TextBox6
-            cxype(4) = TextBox7
-            cxype(5) = TextBox8
-            cxype(6) = TextBox9
-            cxype(7) = TextBox10
-            cxype(8) = TextBox11
-            cxype(9) = TextBox2
-            Dim tba() As TextBox = cxype
+            Dim tba(9) As System.Windows.Forms.TextBox
+            tba(0) = TextBox3
+            tba(1) = TextBox4
+            tba(2) = TextBox5
+            tba(3) = TextBox6
+            tba(4) = TextBox7
+            tba(5) = TextBox8
+            tba(6) = TextBox9
+            tba(7) = TextBox10
+            tba(8) = TextBox11
+            tba(9) = TextBox2
             Dim idx(dud.Count - 1) As String, txt(tba.Count - 1) As String
             For i1 As Integer = 0 To dud.Count - 1
                 If i1 <> 2 Then idx(i1) = tr.ReadLine
@@ -321,27 +319,25 @@ Partial Public Class Form1
             End If
 
             Dim tw As TextWriter = cl(2)
-            Dim rby(4) As System.Windows.Forms.RadioButton
-            rby(0) = RadioButton1
-            rby(1) = RadioButton2
-            rby(2) = RadioButton3
-            rby(3) = RadioButton4
-            rby(4) = RadioButton11
+            Dim rba(4) As System.Windows.Forms.RadioButton
+            rba(0) = RadioButton1
+            rba(1) = RadioButton2
+            rba(2) = RadioButton3
+            rba(3) = RadioButton4
+            rba(4) = RadioButton11
 
-            Dim cxype(8) As System.Windows.Forms.TextBox
-            cxype(0) = TextBox14
-            cxype(1) = TextBox15
-            cxype(2) = TextBox16
-            cxype(3) = TextBox17
-            cxype(4) = TextBox18
-            cxype(5) = TextBox19
-            cxype(6) = TextBox20
-            cxype(7) = TextBox21
-            cxype(8) = TextBox26
+            Dim tba(8) As System.Windows.Forms.TextBox
+            tba(0) = TextBox14
+            tba(1) = TextBox15
+            tba(2) = TextBox16
+            tba(3) = TextBox17
+            tba(4) = TextBox18
+            tba(5) = TextBox19
+            tba(6) = TextBox20
+            tba(7) = TextBox21
+            tba(8) = TextBox26
 
-            Dim tba() As TextBox = cxype
-            Dim rba() As RadioButton = rby
-            For i1 As Integer = 0 To rby.Count - 1
+            For i1 As Integer = 0 To rba.Count - 1
                 tw.WriteLine(rba(i1).Checked)
             Next
             For i1 As Integer = 0 To tba.Count - 1
@@ -370,29 +366,27 @@ Partial Public Class Form1
             End If
 
             Dim tr As TextReader = cl(2)
-            Dim rby(4) As System.Windows.Forms.RadioButton
-            rby(0) = RadioButton1
-            rby(1) = RadioButton2
-            rby(2) = RadioButton3
-            rby(3) = RadioButton4
-            rby(4) = RadioButton11
+            Dim rba(4) As System.Windows.Forms.RadioButton
+            rba(0) = RadioButton1
+            rba(1) = RadioButton2
+            rba(2) = RadioButton3
+            rba(3) = RadioButton4
+            rba(4) = RadioButton11
 
-            Dim cxype(8) As System.Windows.Forms.TextBox
-            cxype(0) = TextBox14
-            cxype(1) = TextBox15
-            cxype(2) = TextBox16
-            cxype(3) = TextBox17
-            cxype(4) = TextBox18
-            cxype(5) = TextBox19
-            cxype(6) = TextBox20
-            cxype(7) = TextBox21
-            cxype(8) = TextBox26
+            Dim tba(8) As System.Windows.Forms.TextBox
+            tba(0) = TextBox14
+            tba(1) = TextBox15
+            tba(2) = TextBox16
+            tba(3) = TextBox17
+            tba(4) = TextBox18
+            tba(5) = TextBox19
+            tba(6) = TextBox20
+            tba(7) = TextBox21
+            tba(8) = TextBox26
 
-            Dim tba() As TextBox = cxype
-            Dim rba() As RadioButton = rby
             ' Both buttons of each group are restored, so the saved selection comes back whichever
             ' is set first.
-            For i1 As Integer = 0 To rby.Count - 1
+            For i1 As Integer = 0 To rba.Count - 1
                 rba(i1).Checked = tr.ReadLine
             Next
             For i1 As Integer = 0 To tba.Count - 1
@@ -420,21 +414,19 @@ Partial Public Class Form1
             End If
 
             Dim tw As TextWriter = cl(2)
-            Dim rby(3) As System.Windows.Forms.RadioButton
-            rby(0) = RadioButton7
-            rby(1) = RadioButton8
-            rby(2) = RadioButton9
-            rby(3) = RadioButton10
+            Dim rba(3) As System.Windows.Forms.RadioButton
+            rba(0) = RadioButton7
+            rba(1) = RadioButton8
+            rba(2) = RadioButton9
+            rba(3) = RadioButton10
 
-            Dim cxype(3) As System.Windows.Forms.TextBox
-            cxype(0) = TextBox23
-            cxype(1) = TextBox24
-            cxype(2) = TextBox25
-            cxype(3) = TextBox27
+            Dim tba(3) As System.Windows.Forms.TextBox
+            tba(0) = TextBox23
+            tba(1) = TextBox24
+            tba(2) = TextBox25
+            tba(3) = TextBox27
 
-            Dim tba() As TextBox = cxype
-            Dim rba() As RadioButton = rby
-            For i1 As Integer = 0 To rby.Count - 1
+            For i1 As Integer = 0 To rba.Count - 1
                 tw.WriteLine(rba(i1).Checked)
             Next
             For i1 As Integer = 0 To tba.Count - 1
