@@ -14,8 +14,8 @@ Partial Public Class Form2
         Dim i, j, k, n, l, l2, nc As Integer
         Dim counter, datcounter As Integer
         Dim langindex, formno As Integer
-        Dim waveflag As Integer
-        Dim tempygs As Double
+        Dim readcode As Integer
+        Dim tmpvalue As Double
         Dim grid As DataGridView
         Dim pw, ph As Double
 
@@ -26,17 +26,17 @@ Partial Public Class Form2
         Dim ncalc, nrow As Integer
         Dim emptyrow As Integer
         Dim sw As Integer
-        Dim tmp0, tmp1, wave, errormsg, itemtext As String
+        Dim tmp0, tmp1, itemname, errormsg, itemtext As String
         Dim datboxes() As TextBox
         Dim datlabels() As Label
         Dim datdefault(), datmin() As Double
         Dim upperlimit, lowerlimit As Double
 
-        Dim trf(), toni(), tdfw(), tdfwf(), truef(), vdsi(), vdsd(), tvdsi() As Double
-        Dim fw0(), rv(), tafw(), ri(), fir0(), roni(), fifw0(), rvds() As Double
+        Dim ivi(), ivd(), eon(), eoff(), err(), ergon(), ergoff(), ergrr() As Double
+        Dim finrth(), fintth(), caserth(), casetth(), igbtrth(), igbttth(), fwdrth(), fwdtth() As Double
         Dim ripple0() As Double
-        Dim rg0, fwtotal0, esum0, firsum0, esum, firsum, vrated, vmin, vliv As Double
-        Dim firmslimit, sweep As Boolean
+        Dim caserthsum, finrthsum, igbtrthsum, fwdrthsum, vccstd, rgstdon, rgstdoff As Double
+        Dim ipm, sweep As Boolean
 
         Dim src()(), dst()(), results()(), rowdata()() As Double
         Dim lossres()(), tempres()(), ripple()(), weights()(), tconst()() As Double
@@ -129,7 +129,7 @@ Partial Public Class Form2
         Next
 
         ' This copies the selected module's ndatcolumn values, starting at index0. Later code
-        ' reads fixed positions: data(0) is the module name, data(6) sets vrated, and
+        ' reads fixed positions: data(0) is the module name, data(6) sets vccstd, and
         ' IsNumeric(data(7)) decides whether rgon and rgoff are used.
         For k = 0 To Form1.ndatcolumn - 1
             data(k) = Form1.data(Form1.index0 + k)
@@ -147,9 +147,9 @@ Partial Public Class Form2
 
         ' The sizes follow the layout of data: seven entries from data(12) and data(19), three
         ' each from data(26) to data(43), and four-term networks from data(45) to data(61).
-        ReDim trf(6), toni(6)
-        ReDim tdfw(2), tdfwf(2), truef(2), vdsi(2), vdsd(2), tvdsi(2)
-        ReDim fw0(3), rv(3), tafw(3), ri(3), fir0(3), roni(3), fifw0(3), rvds(3)
+        ReDim ivi(6), ivd(6)
+        ReDim eon(2), eoff(2), err(2), ergon(2), ergoff(2), ergrr(2)
+        ReDim finrth(3), fintth(3), caserth(3), casetth(3), igbtrth(3), igbttth(3), fwdrth(3), fwdtth(3)
         ReDim ripple0(17)
 
         If caltag <> 1 Then
@@ -209,22 +209,22 @@ Partial Public Class Form2
 
             For counter = 0 To 7
                 tmp0 = datboxes(counter).Text
-                wave = datlabels(counter).Text
+                itemname = datlabels(counter).Text
                 If (counter = 0 Or counter = 3) And modarm(0) < 1.1 Then
                     tmp1 = 0 'fo,pf=0Hzの場合，データ読込みを行わない
                 ElseIf Not IsNumeric(data(7)) And counter > 5 Then
                     tmp1 = 1
                 Else
-                    waveflag = vbfunction.dataread(tmp0, datmin(counter), datdefault(counter), 0)
-                    ' In a sweep the first blank field (waveflag 1) becomes the swept variable
+                    readcode = vbfunction.dataread(tmp0, datmin(counter), datdefault(counter), 0)
+                    ' In a sweep the first blank field (readcode 1) becomes the swept variable
                     ' and holds 0 for now. Later blanks still raise the error. This relies on
                     ' blanknum being -1 on entry.
-                    If waveflag = 1 And blanknum = -1 And caltag = 2 Then
+                    If readcode = 1 And blanknum = -1 And caltag = 2 Then
                         blanknum = counter
                         tmp1 = 0
                     Else
-                        If waveflag <> 0 Then
-                            errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +
+                        If readcode <> 0 Then
+                            errormsg = dataread_errmsg(0) + itemname + dataread_errmsg(readcode) + dataread_errmsg(4) +
                                 CStr(datmin(counter)) + "  -  " + CStr(datdefault(counter))
                             If counter = 0 Then
                                 errormsg += msg(0)("fo_fc")
@@ -232,9 +232,9 @@ Partial Public Class Form2
 
                             datboxes(counter).Focus()
                             datboxes(counter).SelectAll()
-                            ' Only waveflag 3 can be overridden, and only when confidential is
+                            ' Only readcode 3 can be overridden, and only when confidential is
                             ' not 1. The entered value is then kept.
-                            If Form1.confidential = 1 Or waveflag <> 3 Then
+                            If Form1.confidential = 1 Or readcode <> 3 Then
                                 MsgBox(errormsg, MsgBoxStyle.Critical)
                                 Close()
                                 Exit Sub
@@ -353,7 +353,7 @@ Partial Public Class Form2
                 End If
 
                 For j = 0 To 7
-                    wave = headers(j) + ";  #" + CStr(datcounter + 1)
+                    itemname = headers(j) + ";  #" + CStr(datcounter + 1)
                     ' fo and pf are not read when the segments on both sides of this row are
                     ' DC. The first and last rows count as DC on the side with no neighbour.
                     ' Such entries store 0.
@@ -364,19 +364,19 @@ Partial Public Class Form2
                         tmp0 = 1
                     Else
                         tmp0 = grid(j + 1, datcounter).Value
-                        waveflag = vbfunction.dataread(tmp0, datmin(j), datdefault(j), 0)
-                        If waveflag <> 0 Then
-                            errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +
+                        readcode = vbfunction.dataread(tmp0, datmin(j), datdefault(j), 0)
+                        If readcode <> 0 Then
+                            errormsg = dataread_errmsg(0) + itemname + dataread_errmsg(readcode) + dataread_errmsg(4) +
                                 CStr(datmin(j)) + "  -  " + CStr(datdefault(j))
                             If j = 1 Then
                                 errormsg += msg(0)("fo_fc")
-                            ElseIf j = 0 And waveflag = 3 Then
+                            ElseIf j = 0 And readcode = 3 Then
                                 errormsg += msg(0)("time_reverse")
                             End If
                             grid.Focus()
                             grid.CurrentCell = grid(j + 1, datcounter)
 
-                            If Form1.confidential = 1 Or waveflag <> 3 Then
+                            If Form1.confidential = 1 Or readcode <> 3 Then
                                 MsgBox(errormsg, MsgBoxStyle.Critical)
                                 Close()
                                 Exit Sub
@@ -407,7 +407,7 @@ Partial Public Class Form2
                             grid.Focus()
                             grid.CurrentCell = grid(j + 1, datcounter)
 
-                            MsgBox(Form1.msg(0)("dataread_header") + wave + msg(0)("1or2or3"), MsgBoxStyle.Critical)
+                            MsgBox(Form1.msg(0)("dataread_header") + itemname + msg(0)("1or2or3"), MsgBoxStyle.Critical)
                             Close()
                             Exit Sub
                         End If
@@ -431,16 +431,16 @@ Partial Public Class Form2
 
                 If IsNumeric(data(7)) Then
                     tmp0 = datboxes(j).Text
-                    wave = headers(j + 8)
-                    waveflag = vbfunction.dataread(tmp0, datmin(j + 8), datdefault(j + 8), 0)
+                    itemname = headers(j + 8)
+                    readcode = vbfunction.dataread(tmp0, datmin(j + 8), datdefault(j + 8), 0)
 
-                    If waveflag <> 0 Then
-                        errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +
+                    If readcode <> 0 Then
+                        errormsg = dataread_errmsg(0) + itemname + dataread_errmsg(readcode) + dataread_errmsg(4) +
                             CStr(datmin(j + 8)) + "  -  " + CStr(datdefault(j + 8))
 
                         datboxes(j).Focus()
                         datboxes(j).SelectAll()
-                        If Form1.confidential = 1 Or waveflag <> 3 Then
+                        If Form1.confidential = 1 Or readcode <> 3 Then
                             MsgBox(errormsg, MsgBoxStyle.Critical)
                             Close()
                             Exit Sub
@@ -465,8 +465,8 @@ Partial Public Class Form2
         End If
 
         With Form1
-            ' Parameters 0-3 go to fw0, 4-7 to rv, 8 to ta0 and 9 to rg0. Profile mode reads
-            ' ta0 from TextBox27.
+            ' Parameters 0-3 go to finrth, 4-7 to fintth, 8 to ta0 and 9 to caserthsum. Profile
+            ' mode reads ta0 from TextBox27.
             datboxes = {.TextBox4, .TextBox5, .TextBox6, .TextBox7, .TextBox8, .TextBox9, .TextBox10, .TextBox11, .TextBox26, .TextBox2}
             datlabels = {.Label13, .Label14, .Label15, .Label16, .Label17, .Label18, .Label19, .Label20, .Label54, .Label3}
         End With
@@ -476,7 +476,8 @@ Partial Public Class Form2
 
         '計算パラメーターの読み込み
         For i = 0 To datboxes.Count - 1
-            ' fw0 and rg0 may be negative, rv must be 0 or more, and ta0 starts at -274.
+            ' finrth and caserthsum may be negative, fintth must be 0 or more, and ta0 starts at
+            ' -274.
             If i < 4 Or i = 9 Then
                 upperlimit = 1000
                 lowerlimit = -1000
@@ -489,11 +490,11 @@ Partial Public Class Form2
             End If
             tmp0 = datboxes(i).Text
 
-            wave = datlabels(i).Text
-            waveflag = vbfunction.dataread(tmp0, lowerlimit, upperlimit, 0)
-            If waveflag <> 0 Then
+            itemname = datlabels(i).Text
+            readcode = vbfunction.dataread(tmp0, lowerlimit, upperlimit, 0)
+            If readcode <> 0 Then
 
-                errormsg = dataread_errmsg(0) + wave + dataread_errmsg(waveflag) + dataread_errmsg(4) +
+                errormsg = dataread_errmsg(0) + itemname + dataread_errmsg(readcode) + dataread_errmsg(4) +
                     CStr(lowerlimit) + "  -  " + CStr(upperlimit)
 
                 Form1.TabControl1.SelectedTab = Form1.TabPage3
@@ -505,74 +506,72 @@ Partial Public Class Form2
                 Exit Sub
             Else
                 If i < 4 Then
-                    fw0(i) = CDbl(tmp0)
+                    finrth(i) = CDbl(tmp0)
                 ElseIf i < 8 Then
-                    rv(i - 4) = CDbl(tmp0)
+                    fintth(i - 4) = CDbl(tmp0)
                 ElseIf i = 8 Then
                     ta0 = CDbl(tmp0)
                 Else
-                    rg0 = CDbl(tmp0)
+                    caserthsum = CDbl(tmp0)
                 End If
             End If
         Next
 
-        fwtotal0 = fw0(0) + fw0(1) + fw0(2) + fw0(3)
+        finrthsum = finrth(0) + finrth(1) + finrth(2) + finrth(3)
 
         For i = 0 To 6
-            trf(i) = CDbl(data(12 + i))
-            toni(i) = CDbl(data(19 + i))
+            ivi(i) = CDbl(data(12 + i))
+            ivd(i) = CDbl(data(19 + i))
         Next
 
         For i = 0 To 2
-            tdfw(i) = CDbl(data(26 + i))
-            tdfwf(i) = CDbl(data(29 + i))
-            truef(i) = CDbl(data(32 + i))
+            eon(i) = CDbl(data(26 + i))
+            eoff(i) = CDbl(data(29 + i))
+            err(i) = CDbl(data(32 + i))
         Next
 
         For i = 0 To 2
-            vdsi(i) = CDbl(data(35 + i))
-            vdsd(i) = CDbl(data(38 + i))
-            tvdsi(i) = CDbl(data(41 + i))
+            ergon(i) = CDbl(data(35 + i))
+            ergoff(i) = CDbl(data(38 + i))
+            ergrr(i) = CDbl(data(41 + i))
         Next
 
         For i = 0 To 3
-            roni(i) = CDbl(data(45 + i))
-            rvds(i) = CDbl(data(54 + i))
-            ' Example: rg0 equal to data(62) adds 0.00655 to each term, and twice data(62)
+            igbttth(i) = CDbl(data(45 + i))
+            fwdtth(i) = CDbl(data(54 + i))
+            ' Example: caserthsum equal to data(62) adds 0.00655 to each term, and twice data(62)
             ' adds 0.0262.
-            ri(i) = roni(i) + 0.00655 * (rg0 / CDbl(data(62))) ^ 2
+            casetth(i) = igbttth(i) + 0.00655 * (caserthsum / CDbl(data(62))) ^ 2
         Next
 
-        esum0 = 0
-        firsum0 = 0
+        igbtrthsum = 0
+        fwdrthsum = 0
         For i = 0 To 3
-            ' fir0 scales data(44) by data(49) to data(52), and esum0 is their total.
-            fir0(i) = CDbl(data(44)) * CDbl(data(49 + i))
-            fifw0(i) = CDbl(data(53)) * CDbl(data(58 + i))
-            esum0 += fir0(i)
-            firsum0 += fifw0(i)
+            ' igbtrth scales data(44) by data(49) to data(52), and igbtrthsum is their total.
+            igbtrth(i) = CDbl(data(44)) * CDbl(data(49 + i))
+            fwdrth(i) = CDbl(data(53)) * CDbl(data(58 + i))
+            igbtrthsum += igbtrth(i)
+            fwdrthsum += fwdrth(i)
         Next
-        esum = esum0
-        firsum = firsum0
 
         For i = 0 To 3
-            ' tafw splits rg0 in the proportions of fir0, so the four terms sum to rg0.
-            ' Example: fir0 = 0.1, 0.2, 0.3, 0.4 (esum 1.0) with rg0 = 0.5 gives 0.05, 0.1,
-            ' 0.15, 0.2.
-            tafw(i) = rg0 * fir0(i) / esum
+            ' caserth splits caserthsum in the proportions of igbtrth, so the four terms sum to
+            ' caserthsum. Example: igbtrth = 0.1, 0.2, 0.3, 0.4 (igbtrthsum 1.0) with caserthsum =
+            ' 0.5 gives 0.05, 0.1, 0.15, 0.2.
+            caserth(i) = caserthsum * igbtrth(i) / igbtrthsum
         Next
 
-        vrated = CDbl(data(6))
-        ' A numeric data(7) supplies vmin and vliv (data(8)) and clears firmslimit. Otherwise
-        ' firmslimit is set and both values are 1.
+        vccstd = CDbl(data(6))
+        ' A numeric data(7) supplies rgstdon and rgstdoff (data(8)) and clears ipm. Otherwise
+        ' ipm is set and both values are 1.
         If IsNumeric(data(7)) Then
-            firmslimit = False
-            vmin = CDbl(data(7))
-            vliv = CDbl(data(8))
+            ipm = False
+            rgstdon = CDbl(data(7))
+            rgstdoff = CDbl(data(8))
         Else
-            firmslimit = True
-            vmin = 1
-            vliv = 1
+            ipm = True
+            rgstdon = 1
+            rgstdoff = 1
         End If
 
         If caltag <> 1 Then
@@ -639,7 +638,7 @@ Partial Public Class Form2
                 ' a flat two-sample waveform.
                 If modarm(n) > 1.1 Then
                     lossres = Losscalculation(fo(n), ic(n), fc(n), pf(n), modr(n), vcc(n), modarm(n), rgon(n), rgoff(n),
-                                              trf, toni, tdfw, tdfwf, truef, vdsi, vdsd, tvdsi, vrated, vmin, vliv, nsamp1c, firmslimit)
+                                              ivi, ivd, eon, eoff, err, ergon, ergoff, ergrr, vccstd, rgstdon, rgstdoff, nsamp1c, ipm)
                     igbtloss = lossres(0)
                     fwdloss = lossres(1)
                     iviloss = lossres(2)
@@ -677,8 +676,8 @@ Partial Public Class Form2
                     Next
                     ' These are the chip rises above the case, each from the chip's own
                     ' network.
-                    ta12 = rfft(losstotemp(fft(igbtloss), t1cycle, fir0, roni)(0))
-                    ta22 = rfft(losstotemp(fft(fwdloss), t1cycle, fifw0, rvds)(0))
+                    ta12 = rfft(losstotemp(fft(igbtloss), t1cycle, igbtrth, igbttth)(0))
+                    ta22 = rfft(losstotemp(fft(fwdloss), t1cycle, fwdrth, fwdtth)(0))
 
                     ReDim caseloss(nsamp - 1), finloss(nsamp - 1)
                     ReDim tigbt(nsamp - 1), tfwd(nsamp - 1), tcase(nsamp - 1), tfwdcase(nsamp - 1), tfin(nsamp - 1)
@@ -692,8 +691,8 @@ Partial Public Class Form2
                             finloss(i) = caseloss(i) * 6
                         Next
 
-                        ta13 = rfft(losstotemp(fft(caseloss), t1cycle, tafw, ri)(0))
-                        ta23 = rfft(losstotemp(fft(finloss), t1cycle, fw0, rv)(0))
+                        ta13 = rfft(losstotemp(fft(caseloss), t1cycle, caserth, casetth)(0))
+                        ta23 = rfft(losstotemp(fft(finloss), t1cycle, finrth, fintth)(0))
                         For i = 0 To nsamp - 1
                             tfin(i) = ta0 + ta23(i)
                             tcase(i) = tfin(i) + ta13(i)
@@ -717,7 +716,7 @@ Partial Public Class Form2
                     ' dcres items 0-6 follow the Losscalculation order, and items 7-8 are the
                     ' other chips' losses.
                     dcres = dcloss(ic(n), fc(n), modr(n), vcc(n), modarm(n), rgon(n), rgoff(n),
-                                   trf, toni, tdfw, tdfwf, truef, vdsi, vdsd, tvdsi, vrated, vmin, vliv, firmslimit)
+                                   ivi, ivd, eon, eoff, err, ergon, ergoff, ergrr, vccstd, rgstdon, rgstdoff, ipm)
 
                     nsamp = 2
                     t1cycle = 1
@@ -737,15 +736,15 @@ Partial Public Class Form2
                     ReDim tigbt(1), tfwd(1), tcase(1), tfin(1), tfwdcase(1)
 
                     ' The DC steady rise is loss times the network total. Example: 100 with
-                    ' esum = 0.2 gives 20.
-                    ta12(0) = igbtloss(0) * esum
-                    ta22(0) = fwdloss(0) * firsum
+                    ' igbtrthsum = 0.2 gives 20.
+                    ta12(0) = igbtloss(0) * igbtrthsum
+                    ta22(0) = fwdloss(0) * fwdrthsum
 
                     If calhsink Then
-                        ta13(0) = igbtloss(0) * rg0
-                        ta32(0) = fwdloss(0) * rg0
+                        ta13(0) = igbtloss(0) * caserthsum
+                        ta32(0) = fwdloss(0) * caserthsum
                         ' The fin counts this IGBT and FWD once and the other chips twice.
-                        ta23(0) = (igbtloss(0) + fwdloss(0) + 2 * (otherigbtloss(0) + otherfwdloss(0))) * fwtotal0
+                        ta23(0) = (igbtloss(0) + fwdloss(0) + 2 * (otherigbtloss(0) + otherfwdloss(0))) * finrthsum
 
                         tfin = New Double() {ta0 + ta23(0), ta0 + ta23(0)}
                         tcase = New Double() {tfin(0) + ta13(0), tfin(0) + ta13(0)}
@@ -765,13 +764,13 @@ Partial Public Class Form2
                     src = {tigbt, tfwd, tcase, tfin}
                     For i = 7 To 18
                         If ((i - 7) Mod 3 = 0) Then
-                            tempygs = minimum(src((i - 7) \ 3))
+                            tmpvalue = minimum(src((i - 7) \ 3))
                         ElseIf ((i - 7) Mod 3 = 1) Then
-                            tempygs = average(src((i - 7) \ 3))
+                            tmpvalue = average(src((i - 7) \ 3))
                         Else
-                            tempygs = maximum(src((i - 7) \ 3))
+                            tmpvalue = maximum(src((i - 7) \ 3))
                         End If
-                        results(i)(n) = tempygs
+                        results(i)(n) = tmpvalue
                     Next
 
                     ' Progress is shown every 10 points, so n = 49 shows 100 %.
@@ -948,17 +947,17 @@ Partial Public Class Form2
                     nacdone += 1
 
                     lossres = Losscalculation(fo(n), ic(n), fc(n), pf(n), modr(n), vcc(n), modarm(n), rgon(n), rgoff(n),
-                                              trf, toni, tdfw, tdfwf, truef, vdsi, vdsd, tvdsi, vrated, vmin, vliv, nsamp1c, firmslimit)
+                                              ivi, ivd, eon, eoff, err, ergon, ergoff, ergrr, vccstd, rgstdon, rgstdoff, nsamp1c, ipm)
 
                     ' src points at the profile-length arrays, so each cycle average lands in
                     ' sample n.
                     src = {igbtloss, fwdloss, iviloss, ivdloss, onloss, offloss, rrloss}
                     For j = 0 To 6
-                        tempygs = 0
+                        tmpvalue = 0
                         For i = 0 To nsamp1c - 1
-                            tempygs += lossres(j)(i)
+                            tmpvalue += lossres(j)(i)
                         Next
-                        src(j)(n) = tempygs / nsamp1c
+                        src(j)(n) = tmpvalue / nsamp1c
                     Next
 
                     If Not onlyavetemp Then
@@ -977,8 +976,8 @@ Partial Public Class Form2
                             niccyc(i) = lossres(1)(sw) + (lossres(1)((sw + 1) Mod nsamp1c) - lossres(1)(sw)) * (i / nsamp21c - sw / nsamp1c) * nsamp1c
                         Next
 
-                        ta12 = rfft(losstotemp(fft(nfcyc), t1cycle, fir0, roni)(0))
-                        ta22 = rfft(losstotemp(fft(niccyc), t1cycle, fifw0, rvds)(0))
+                        ta12 = rfft(losstotemp(fft(nfcyc), t1cycle, igbtrth, igbttth)(0))
+                        ta22 = rfft(losstotemp(fft(niccyc), t1cycle, fwdrth, fwdtth)(0))
                         ReDim tigbt(nsamp21c - 1)
                         ReDim tfwd(nsamp21c - 1)
                         ReDim tcase(nsamp21c - 1)
@@ -991,8 +990,8 @@ Partial Public Class Form2
                                 cyccase(i) = nfcyc(i) + niccyc(i)
                                 cycfin(i) = cyccase(i) * 6
                             Next
-                            ta13 = rfft(losstotemp(fft(cyccase), t1cycle, tafw, ri)(0))
-                            ta23 = rfft(losstotemp(fft(cycfin), t1cycle, fw0, rv)(0))
+                            ta13 = rfft(losstotemp(fft(cyccase), t1cycle, caserth, casetth)(0))
+                            ta23 = rfft(losstotemp(fft(cycfin), t1cycle, finrth, fintth)(0))
 
                             For i = 0 To nsamp21c - 1
                                 tfin(i) = ta0 + ta23(i)
@@ -1053,7 +1052,7 @@ Partial Public Class Form2
                     ndcdone += 1
 
                     dcres = dcloss(ic(n), fc(n), modr(n), vcc(n), modarm(n), rgon(n), rgoff(n),
-                                   trf, toni, tdfw, tdfwf, truef, vdsi, vdsd, tvdsi, vrated, vmin, vliv, firmslimit)
+                                   ivi, ivd, eon, eoff, err, ergon, ergoff, ergrr, vccstd, rgstdon, rgstdoff, ipm)
                     igbtloss(n) = dcres(0)
                     fwdloss(n) = dcres(1)
                     iviloss(n) = dcres(2)
@@ -1076,31 +1075,31 @@ Partial Public Class Form2
                 ' expdecrease receives when the profile is not cyclic. ripple0 keeps the first
                 ' ripple values for the same purpose.
                 If n = 0 Then
-                    igbtloss0 = igbtloss(0) * esum
-                    fwdloss0 = fwdloss(0) * firsum
-                    caseloss0 = caseloss(0) * rg0
-                    fwdcaseloss0 = fwdcaseloss(0) * rg0
-                    finloss0 = finloss(0) * fwtotal0
+                    igbtloss0 = igbtloss(0) * igbtrthsum
+                    fwdloss0 = fwdloss(0) * fwdrthsum
+                    caseloss0 = caseloss(0) * caserthsum
+                    fwdcaseloss0 = fwdcaseloss(0) * caserthsum
+                    finloss0 = finloss(0) * finrthsum
                     For j = 0 To 17
                         ripple0(j) = ripple(j)(0)
                     Next
                 End If
 
-                tempygs = DateAndTime.Timer
-                If tempygs - lasttime > 1 Then
+                tmpvalue = DateAndTime.Timer
+                If tmpvalue - lasttime > 1 Then
                     ' In this cost model a DC sample costs 1/speedratio of an AC sample. The
                     ' FFT work still ahead costs nsamp / fftcost AC samples, and slownum adds
                     ' a fixed amount. Example ignoring DC: 1.2 s for 10 AC samples gives 0.12
                     ' s each. With 90 left, nsamp = 65536, fftcost = 12.5 and slownum = 10,
                     ' the estimate is 0.12 * (90 + 5242.9 + 10), about 641 s.
-                    esttime = (tempygs - lasttime) / (nacdone + ndcdone / speedratio) * (nac - nacdone + (ndc - ndcdone) / speedratio + nsamp / fftcost + slownum)
+                    esttime = (tmpvalue - lasttime) / (nacdone + ndcdone / speedratio) * (nac - nacdone + (ndc - ndcdone) / speedratio + nsamp / fftcost + slownum)
                     ' The counters are rebased so each estimate uses only the work of the last
                     ' interval.
                     nac -= nacdone
                     ndc -= ndcdone
                     nacdone = 0
                     ndcdone = 0
-                    lasttime = tempygs
+                    lasttime = tmpvalue
 
                     If asked = 0 And esttime > 5 Then
                         If MsgBox(msg(0)("calc_time0") +
@@ -1202,15 +1201,15 @@ Partial Public Class Form2
             lasttime = DateAndTime.Timer
             ' Item 0 of the losstotemp result is passed to rfft, and item 1 feeds expdecrease
             ' together with the starting rise. Cyclic profiles skip expdecrease.
-            tempres = losstotemp(fft(igbtloss), t1cycle, fir0, roni)
+            tempres = losstotemp(fft(igbtloss), t1cycle, igbtrth, igbttth)
             ta12 = rfft(tempres(0))
             If Not cyclic Then
-                ta12 = expdecrease(ta12, tempres(1), igbtloss0, t1cycle, fir0, roni, lossfouriemag)
+                ta12 = expdecrease(ta12, tempres(1), igbtloss0, t1cycle, igbtrth, igbttth, lossfouriemag)
             End If
-            tempres = losstotemp(fft(fwdloss), t1cycle, fifw0, rvds)
+            tempres = losstotemp(fft(fwdloss), t1cycle, fwdrth, fwdtth)
             ta22 = rfft(tempres(0))
             If Not cyclic Then
-                ta22 = expdecrease(ta22, tempres(1), fwdloss0, t1cycle, fifw0, rvds, lossfouriemag)
+                ta22 = expdecrease(ta22, tempres(1), fwdloss0, t1cycle, fwdrth, fwdtth, lossfouriemag)
             End If
             ' Two stages were timed, so esttime is the time per stage.
             esttime = (DateAndTime.Timer - lasttime) / 2
@@ -1230,19 +1229,19 @@ Partial Public Class Form2
             End If
 
             ' Each network's weights are its values divided by their sum, so each set sums to
-            ' 1. tafw was built to sum to rg0, so weights(2) equals fir0 / esum. A zero sum
-            ' gives NaN weights.
-            tconst = {roni, rvds, ri, rv}
+            ' 1. caserth was built to sum to caserthsum, so weights(2) equals igbtrth / igbtrthsum.
+            ' A zero sum gives NaN weights.
+            tconst = {igbttth, fwdtth, casetth, fintth}
             ReDim weights(3)
             ReDim weights(0)(3)
             ReDim weights(1)(3)
             ReDim weights(2)(3)
             ReDim weights(3)(3)
             For i = 0 To 3
-                weights(0)(i) = fir0(i) / esum
-                weights(1)(i) = fifw0(i) / firsum
-                weights(2)(i) = tafw(i) / rg0
-                weights(3)(i) = fw0(i) / fwtotal0
+                weights(0)(i) = igbtrth(i) / igbtrthsum
+                weights(1)(i) = fwdrth(i) / fwdrthsum
+                weights(2)(i) = caserth(i) / caserthsum
+                weights(3)(i) = finrth(i) / finrthsum
             Next
             ' This is the thermal-stage index of each of the nine ripple series per side, in
             ' the counter order used when they were filled. Series 0 came from the IGBT stage,
@@ -1271,25 +1270,25 @@ Partial Public Class Form2
             Next
 
             If calhsink Then
-                tempres = losstotemp(fft(caseloss), t1cycle, tafw, ri)
+                tempres = losstotemp(fft(caseloss), t1cycle, caserth, casetth)
                 ta13 = rfft(tempres(0))
                 restcount = restdisp(restcount, esttime)
                 If Not cyclic Then
-                    ta13 = expdecrease(ta13, tempres(1), caseloss0, t1cycle, tafw, ri, lossfouriemag)
+                    ta13 = expdecrease(ta13, tempres(1), caseloss0, t1cycle, caserth, casetth, lossfouriemag)
                 End If
 
-                tempres = losstotemp(fft(fwdcaseloss), t1cycle, tafw, ri)
+                tempres = losstotemp(fft(fwdcaseloss), t1cycle, caserth, casetth)
                 ta32 = rfft(tempres(0))
                 restcount = restdisp(restcount, esttime)
                 If Not cyclic Then
-                    ta32 = expdecrease(ta32, tempres(1), fwdcaseloss0, t1cycle, tafw, ri, lossfouriemag)
+                    ta32 = expdecrease(ta32, tempres(1), fwdcaseloss0, t1cycle, caserth, casetth, lossfouriemag)
                 End If
 
-                tempres = losstotemp(fft(finloss), t1cycle, fw0, rv)
+                tempres = losstotemp(fft(finloss), t1cycle, finrth, fintth)
                 ta23 = rfft(tempres(0))
                 restcount = restdisp(restcount, esttime)
                 If Not cyclic Then
-                    ta23 = expdecrease(ta23, tempres(1), finloss0, t1cycle, fw0, rv, lossfouriemag)
+                    ta23 = expdecrease(ta23, tempres(1), finloss0, t1cycle, finrth, fintth, lossfouriemag)
                 End If
 
                 ' Temperatures stack from ambient: fin, then case, then chip. Max and min add
