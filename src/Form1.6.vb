@@ -26,10 +26,10 @@ Partial Public Class Form1
             ' Keeps only the folder part of the chosen path, e.g. "C:\work\a.sv3" gives "C:\work".
             ' This runs before the error checks, so the folder is remembered even when loading
             ' fails.
-            svfolder = Strings.Left(CType(target(1), String), InStrRev(CType(target(1), String), IO.Path.DirectorySeparatorChar, -1) - 1)
+            svfolder = Strings.Left(target(1), InStrRev(target(1), IO.Path.DirectorySeparatorChar) - 1)
 
 
-            Dim cap As String = CType(msg(0)("fileload_error0") & target(1), String)
+            Dim cap As String = msg(0)("fileload_error0") & target(1)
             If target(0) = 2 Then
                 MsgBox(cap + msg(0)("fileload_error1"), MsgBoxStyle.Critical)
                 Exit Sub
@@ -41,17 +41,17 @@ Partial Public Class Form1
             ' The file is read strictly in order: four radio states, four text values, the dud(2)
             ' index, the row count, then the grid cells. Changing the save layout means changing
             ' this sequence too.
-            Dim file As TextReader = CType(target(2), TextReader)
+            Dim file As TextReader = target(2)
             Dim i As Integer
             Dim rad0() As RadioButton = {RadioButton7, RadioButton8, RadioButton9, RadioButton10}
             For i = 0 To rad0.Count - 1
-                rad0(i).Checked = CType(file.ReadLine, Boolean)
+                rad0(i).Checked = file.ReadLine
             Next
             Dim box0() As TextBox = {TextBox23, TextBox24, TextBox25, TextBox27}
             For i = 0 To box0.Count - 1
                 box0(i).Text = vbfunction.changetoeachregion(file.ReadLine, decdot)
             Next
-            dud(2).SelectedIndex = CType(file.ReadLine, Integer)
+            dud(2).SelectedIndex = file.ReadLine
 
             ' The radio buttons, text boxes and dud(2) are already updated at this point, so a bad
             ' row count leaves them changed while the grid stays as it was.
@@ -69,7 +69,7 @@ Partial Public Class Form1
             End If
 
             Dim before As Integer = dgv.RowCount
-            Dim after As Integer = CType(rowct, Integer)
+            Dim after As Integer = rowct
 
             ' Resizes the grid to the saved row count. Extra rows are removed from the top, at
             ' index 0.
@@ -190,7 +190,7 @@ Partial Public Class Form1
             If fsttag = False And index0 <> -1 Then
                 ' The factor is (1000 - index*5)/100. At the default index 180 it is 1, so the
                 ' stored value is shown unchanged. Index 170 gives 1.5.
-                box0.Text = CType(CType(data(index0 + 62), Double) * (1000 - dud(3).SelectedIndex * 5) / 100, String)
+                box0.Text = data(index0 + 62) * (1000 - dud(3).SelectedIndex * 5) / 100
             End If
         End If
     End Sub
@@ -202,7 +202,7 @@ Partial Public Class Form1
 
     Private Sub DomainUpDown4_SelectedItemChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DomainUpDown4.SelectedItemChanged
         If RadioButton13.Checked = True And fsttag = False And index0 <> -1 Then
-            TextBox2.Text = CType(CType(data(index0 + 62), Double) * (1000 - dud(3).SelectedIndex * 5) / 100, String)
+            TextBox2.Text = data(index0 + 62) * (1000 - dud(3).SelectedIndex * 5) / 100
         End If
     End Sub
 

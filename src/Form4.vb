@@ -56,7 +56,7 @@ Public Class Form4
 
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
         ' The plot index is the sender's position in pict. PictureBox1 is added to pict in Resize.
-        Dim n As Integer = pict.IndexOf(CType(sender, PictureBox))
+        Dim n As Integer = pict.IndexOf(sender)
         graphparameterset()
         picpaint(e, plotsort(n), frame(n), curve(n), overpic(n), picrange(n), manyplot(n), gmargin(n))
     End Sub

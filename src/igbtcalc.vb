@@ -65,8 +65,7 @@ Public Class igbtcalc
         ' diode conduction, 4 turn-on, 5 turn-off, 6 recovery.
         Dim retvec(6)() As Double
         For i = 0 To 6
-            Dim par = New Double(nsamp - 1) {}
-            retvec(i) = par
+            retvec(i) = New Double(nsamp - 1) {}
         Next
 
 
@@ -204,9 +203,9 @@ Public Class igbtcalc
             ifphase(i) = ic * Math.Sin(theta(i) - teta0 + (dteta) * mu) * Math.Sqrt(2)
             ' idphase and ifp are 0/1 flags, not currents. ifp is 1 when the phase current is
             ' negative and the diode carries it.
-            idphase(i) = CDbl(IIf(ifphase(i) > 0, 1, 0))
+            idphase(i) = IIf(ifphase(i) > 0, 1, 0)
             ifn(i) = ifphase(i)
-            ifp(i) = CDbl(IIf(ifn(i) < 0, 1, 0))
+            ifp(i) = IIf(ifn(i) < 0, 1, 0)
             ' idn is the current at the turn-on edge (1 - pmr into the step). A negative value
             ' means no switch turn-on loss.
             idn(i) = ic * Math.Sin(theta(i) - teta0 + (dteta) * (1 - pmr(i))) * Math.Sqrt(2)

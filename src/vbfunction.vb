@@ -248,19 +248,19 @@ Public Class vbfunction
         dlg.InitialDirectory = dir
         If file <> "" Then dlg.FileName = file
         If dlg.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
-            ret.Add(CInt(1))
+            ret.Add(1)
             filesave = ret
             Exit Function
         End If
         Try
             tw = My.Computer.FileSystem.OpenTextFileWriter(dlg.FileName, False, System.Text.Encoding.Default)
             If softname <> "" Then Call checkerwrite(tw, softname)
-            ret.Add(CInt(0))
+            ret.Add(0)
             ret.Add(dlg.FileName)
             ret.Add(tw)
             filesave = ret
         Catch ex As Exception
-            ret.Add(CInt(2))
+            ret.Add(2)
             ret.Add(dlg.FileName)
             filesave = ret
         End Try
@@ -277,7 +277,7 @@ Public Class vbfunction
         dlg.InitialDirectory = dir
         If file <> "" Then dlg.FileName = file
         If dlg.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
-            ret.Add(CInt(1))
+            ret.Add(1)
             fileload = ret
             Exit Function
         End If
@@ -287,18 +287,18 @@ Public Class vbfunction
                 ' Code 3 means the header did not match; the reader is closed and not returned.
                 If filecheck(tr, softname) = True Then
                     tr.Close()
-                    ret.Add(CInt(3))
+                    ret.Add(3)
                     ret.Add(dlg.FileName)
                     fileload = ret
                     Exit Function
                 End If
             End If
-            ret.Add(CInt(0))
+            ret.Add(0)
             ret.Add(dlg.FileName)
             ret.Add(tr)
             fileload = ret
         Catch ex As Exception
-            ret.Add(CInt(2))
+            ret.Add(2)
             ret.Add(dlg.FileName)
             fileload = ret
         End Try
