@@ -7,7 +7,7 @@ Public Class Form3
     Public msg(confidential - 1) As Dictionary(Of String, String)
     Dim axistag2 As Boolean
     Dim valid As Boolean
-    Dim o(1) As Double
+    Dim bounds(1) As Double
     Dim axis2 As Integer
 
     ''' <summary>
@@ -25,7 +25,7 @@ Public Class Form3
             logtag = RadioButton1.Checked
             If axistag Then
                 ' Bounds are sorted, so entering 5 then 2 still yields {2, 5}.
-                newrange = {Math.Min(o(0), o(1)), Math.Max(o(0), o(1))}
+                newrange = {Math.Min(bounds(0), bounds(1)), Math.Max(bounds(0), bounds(1))}
             End If
             Return True
         Else
@@ -34,12 +34,12 @@ Public Class Form3
     End Function
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim language As Integer = Form1.Label24.Text
-        Dim formerstatus As Integer = 2
+        Dim formno As Integer = 2
         Dim contextmenus() As ContextMenuStrip = {}
         Dim dgv As DataGridView = Form1.DataGridView1
-        control = specifycontrol(Me, newlb, formerstatus, contextmenus)
+        control = specifycontrol(Me, newlb, formno, contextmenus)
         languagechange(Me, control, dgv,
-                       msg, ctrtext, tips, ToolTip1, language, formerstatus)
+                       msg, ctrtext, tips, ToolTip1, language, formno)
 
         Dim word() As String = msg(0)("axis_minimax").Split("_")
         ' The message holds two underscore-separated words per axis: axis 0 uses entries 0 and 1,
@@ -64,7 +64,7 @@ Public Class Form3
                 tbx(i).SelectAll()
                 Exit For
             Else
-                o(i) = tbx(i).Text
+                bounds(i) = tbx(i).Text
                 ' The dialog closes only once both boxes pass; any failure exits the loop with
                 ' valid unset.
                 If i = 1 Then

@@ -218,10 +218,10 @@ Partial Public Class Graph
         Dim font As New Font("Arial", 8)
         Dim min As Double = Calc.minimum(x)
         Dim max As Double = Calc.maximum(x)
-        Dim savemax As Double
+        Dim rangeend As Double
         Dim smax, smin, slimit As Double
         Dim limit As Double
-        Dim intsum(), line() As Integer
+        Dim toplimit(), bottomlimit() As Integer
 
         If axistag Then
             smin = newrange(0)
@@ -247,35 +247,35 @@ Partial Public Class Graph
         End If
 
 
-        intsum = New Integer(1) {}
-        line = New Integer(1) {}
-        ' intsum and line hold {leading digit, decade} of the top and bottom limits. Fixed ranges
-        ' round the digit inward and auto ranges round it outward. Example: auto 0.03..450 gives
-        ' line {3,-2}, intsum {5,2} and range 0.03..500.
-        intsum(1) = Int(Math.Log10(smax))
-        line(1) = Int(Math.Log10(smin))
+        toplimit = New Integer(1) {}
+        bottomlimit = New Integer(1) {}
+        ' toplimit and bottomlimit hold {leading digit, decade} of the top and bottom limits. Fixed
+        ' ranges round the digit inward and auto ranges round it outward. Example: auto 0.03..450
+        ' gives bottomlimit {3,-2}, toplimit {5,2} and range 0.03..500.
+        toplimit(1) = Int(Math.Log10(smax))
+        bottomlimit(1) = Int(Math.Log10(smin))
 
 
         If axistag Then
-            intsum(0) = Int(smax * 10 ^ (0 - intsum(1)))
-            line(0) = -Int(-smin * 10 ^ (0 - line(1)))
+            toplimit(0) = Int(smax * 10 ^ (0 - toplimit(1)))
+            bottomlimit(0) = -Int(-smin * 10 ^ (0 - bottomlimit(1)))
 
         Else
-            intsum(0) = -Int(-smax * 10 ^ (0 - intsum(1)))
-            line(0) = Int(smin * 10 ^ (0 - line(1)))
+            toplimit(0) = -Int(-smax * 10 ^ (0 - toplimit(1)))
+            bottomlimit(0) = Int(smin * 10 ^ (0 - bottomlimit(1)))
         End If
         ' A leading digit of 10 rolls over to 1 in the next decade, and 0 rolls back to 9 in the
         ' previous one, so digits stay within 1..9.
-        If intsum(0) = 10 Then
-            intsum(0) = 1
-            intsum(1) += 1
+        If toplimit(0) = 10 Then
+            toplimit(0) = 1
+            toplimit(1) += 1
         End If
-        If line(0) = 0 Then
-            line(0) = 9
-            line(1) -= 1
+        If bottomlimit(0) = 0 Then
+            bottomlimit(0) = 9
+            bottomlimit(1) -= 1
         End If
         If Not axistag Then
-            newrange = New Double() {line(0) * 10 ^ (line(1)), intsum(0) * 10 ^ (intsum(1))}
+            newrange = New Double() {bottomlimit(0) * 10 ^ (bottomlimit(1)), toplimit(0) * 10 ^ (toplimit(1))}
         End If
 
         Dim Intpnum = {0, 1, 2}
@@ -283,17 +283,17 @@ Partial Public Class Graph
         For Each nn In Intpnum
             intplist(nn) = New List(Of String)
         Next
-        Dim flug, intsetnum As Integer
+        Dim labelcount, intsetnum As Integer
         Dim imul, imax As Integer
-        flug = 0
+        labelcount = 0
 
         ' One tick for every j*10^i from the bottom limit to the top, which is up to nine per
         ' decade. Row 1 holds log10 of the tick, because the frame is drawn in log units.
-        For i = line(1) To intsum(1) 'digit up Loop
+        For i = bottomlimit(1) To toplimit(1) 'digit up Loop
             imul = 1
-            If i = line(1) Then imul = line(0)
+            If i = bottomlimit(1) Then imul = bottomlimit(0)
             imax = 9
-            If i = intsum(1) Then imax = intsum(0)
+            If i = toplimit(1) Then imax = toplimit(0)
 
             For j = imul To imax
                 intplist(0).Add(vbfunction.numdisp(j * 10 ^ (i), 0))
@@ -301,19 +301,19 @@ Partial Public Class Graph
                 ' Only every intsetnum-th decade mark gets a label, which caps labelled decades at
                 ' about six. VB Mod keeps the sign of i, but a zero remainder still means
                 ' divisible.
-                intsetnum = Int((intsum(1) - line(1)) / 5)
+                intsetnum = Int((toplimit(1) - bottomlimit(1)) / 5)
                 If intsetnum = 0 Then intsetnum = 1
 
                 If j = 1 Then
                     If i Mod intsetnum = 0 Then
                         intplist(2).Add(-Int(-g.MeasureString((intplist(0)(intplist(0).Count - 1)), font, 1000).Width))
-                        flug += 1
-                        If flug = 1 Then limit = intplist(0)(intplist(0).Count - 1)
+                        labelcount += 1
+                        If labelcount = 1 Then limit = intplist(0)(intplist(0).Count - 1)
 
                     Else
                         ' Width "0" means gridline without label. "-1" means no gridline at all,
                         ' used once the range covers 12 decades or more.
-                        If intsum(1) - line(1) < 12 Then
+                        If toplimit(1) - bottomlimit(1) < 12 Then
                             intplist(2).Add("0")
                         Else
                             intplist(2).Add("-1")
@@ -321,7 +321,7 @@ Partial Public Class Graph
                     End If
 
                 Else
-                    If intsum(1) - line(1) < 12 Then
+                    If toplimit(1) - bottomlimit(1) < 12 Then
                         intplist(2).Add("0")
                     Else
                         intplist(2).Add("-1")
@@ -333,7 +333,7 @@ Partial Public Class Graph
 
         ' No decade mark was labelled. Label the first and last ticks, or the one tick plus the
         ' range end farther from it, or both range ends when there are no ticks.
-        If flug < 1 Then
+        If labelcount < 1 Then
             If intplist(0).Count > 1 Then
                 intplist(2)(0) = -Int(-g.MeasureString(intplist(0)(0), font, 1000).Width)
                 intplist(2)(intplist(2).Count - 1) = -Int(-g.MeasureString(intplist(0)(intplist(0).Count - 1), font, 1000).Width)
@@ -341,12 +341,12 @@ Partial Public Class Graph
             ElseIf intplist(0).Count = 1 Then
                 intplist(2)(0) = -Int(-g.MeasureString(intplist(0)(0), font, 1000).Width)
                 If intplist(0)(0) < Math.Sqrt(newrange(1) * newrange(0)) Then
-                    savemax = newrange(1)
+                    rangeend = newrange(1)
                 Else
-                    savemax = newrange(0)
+                    rangeend = newrange(0)
                 End If
-                intplist(0).Add(vbfunction.numdisp(savemax, digit(savemax, intplist(0)(intplist(0).Count - 1))))
-                intplist(1).Add(Math.Log10(savemax))
+                intplist(0).Add(vbfunction.numdisp(rangeend, digit(rangeend, intplist(0)(intplist(0).Count - 1))))
+                intplist(1).Add(Math.Log10(rangeend))
                 intplist(2).Add(-Int(-g.MeasureString(intplist(0)(intplist(0).Count - 1), font, 1000).Width))
             Else
                 For j = 0 To 1
@@ -361,7 +361,7 @@ Partial Public Class Graph
         Else
             ' Exactly one decade mark was labelled. Also label the tick at the opposite end,
             ' judged against the geometric mean of the first and last ticks.
-            If flug < 2 Then
+            If labelcount < 2 Then
                 If intplist(0).Count > 1 Then
                     If limit < Math.Sqrt(intplist(0)(intplist(0).Count - 1) * intplist(0)(0)) Then
                         intplist(2)(intplist(2).Count - 1) = -Int(-g.MeasureString(intplist(0)(intplist(0).Count - 1), font, 1000).Width)
@@ -370,12 +370,12 @@ Partial Public Class Graph
                     End If
                 Else
                     If intplist(0)(0) < Math.Sqrt(newrange(1) * newrange(0)) Then
-                        savemax = newrange(1)
+                        rangeend = newrange(1)
                     Else
-                        savemax = newrange(0)
+                        rangeend = newrange(0)
                     End If
-                    intplist(0).Add(vbfunction.numdisp(savemax, digit(savemax, intplist(0)(intplist(0).Count - 1))))
-                    intplist(1).Add(Math.Log10(savemax))
+                    intplist(0).Add(vbfunction.numdisp(rangeend, digit(rangeend, intplist(0)(intplist(0).Count - 1))))
+                    intplist(1).Add(Math.Log10(rangeend))
                     intplist(2).Add(-Int(-g.MeasureString(intplist(0)(intplist(0).Count - 1), font, 1000).Width))
                 End If
             End If
@@ -398,7 +398,7 @@ Partial Public Class Graph
 
         Dim picx As Integer = pix(0)
         Dim picy As Integer = pix(1)
-        Dim canpan As Integer = plotname.Count
+        Dim ncurve As Integer = plotname.Count
         frame = New Bitmap(picx, picy)
         Dim g As Graphics = Graphics.FromImage(frame)
         g.FillRectangle(Brushes.White, 0, 0, picx, picy)
@@ -432,7 +432,7 @@ Partial Public Class Graph
         ' Legend entries flow left to right and wrap when they would pass the right margin. Each
         ' wrap moves the frame top down one text line. caprange stores each entry's hit box for
         ' the mouse handlers.
-        For n = 0 To (canpan - 1)
+        For n = 0 To (ncurve - 1)
             Dim canwidth As Integer = -Int(-g.MeasureString(plotname(n), font2, 1000).Width) + 13
             If ykeepx + canwidth > picx - capy Then
                 ykeepx = frameleft
@@ -554,11 +554,11 @@ Partial Public Class Graph
             ' Each addline(j) is {label, value}. A red reference line is drawn only when the value
             ' lies inside the axis range, and its label is flipped to the side with more room.
             If addline(j)(0) <> "" Then
-                Dim amari As Double = CDbl(addline(j)(1))
-                If newrange(j)(0) <= amari And amari <= newrange(j)(1) Then
-                    If logtag(j) Then amari = Math.Log10(amari)
+                Dim linevalue As Double = CDbl(addline(j)(1))
+                If newrange(j)(0) <= linevalue And linevalue <= newrange(j)(1) Then
+                    If logtag(j) Then linevalue = Math.Log10(linevalue)
                     If j = 0 Then
-                        ykeepx = CInt((amari - scalex1) * (r1) / (scalex2 - scalex1)) + frameleft
+                        ykeepx = CInt((linevalue - scalex1) * (r1) / (scalex2 - scalex1)) + frameleft
                         g.DrawLine(pred, ykeepx, frametop, ykeepx, frametop + r2)
                         Dim gw As Integer = -Int(-g.MeasureString(addline(j)(0), font2, 1000).Width)
                         If ykeepx - frameleft > r1 / 2 Then
@@ -567,7 +567,7 @@ Partial Public Class Graph
                             g.DrawString(addline(j)(0), font2, Brushes.Red, ykeepx, frametop)
                         End If
                     Else
-                        ytyy = CInt((scaley2 - amari) * (r2) / (scaley2 - scaley1)) + frametop
+                        ytyy = CInt((scaley2 - linevalue) * (r2) / (scaley2 - scaley1)) + frametop
                         g.DrawLine(pred, frameleft, ytyy, frameleft + r1, ytyy)
                         Dim gh As Integer = -Int(-g.MeasureString(addline(j)(1), font2, 1000).Height)
                         If ytyy < r2 / 2 Then
@@ -903,13 +903,13 @@ Partial Public Class Graph
                         ' plot's right edge.
                         If rx + 3 + gox > picrange(0)(1) Then rx -= gox + 6
 
-                        Dim pelk = New Pen(Brushes.Black, 2)
+                        Dim crosspen = New Pen(Brushes.Black, 2)
                         ghx.FillRectangle(Brushes.White, rx + 3, e.Y, gox, goh * 2)
                         ghx.DrawString(xa, font, Brushes.Black, rx + 3, e.Y)
                         ghx.DrawString(ya, font, Brushes.Black, rx + 3, e.Y + goh)
-                        ghx.DrawLine(pelk, e.X - 10, e.Y, e.X + 10, e.Y)
-                        ghx.DrawLine(pelk, e.X, e.Y - 10, e.X, e.Y + 10)
-                        pelk.Dispose()
+                        ghx.DrawLine(crosspen, e.X - 10, e.Y, e.X + 10, e.Y)
+                        ghx.DrawLine(crosspen, e.X, e.Y - 10, e.X, e.Y + 10)
+                        crosspen.Dispose()
                     Else
                         Dim RGBc = {RGB(255, 0, 0), RGB(0, 0, 255), _
                                  RGB(0, 255, 0), RGB(0, 255, 255), _
