@@ -59,20 +59,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub combobox5change()
-        Dim noimgtmp As Integer
-        Dim dattmp0 As String()
+        Dim defaults As String()
         Dim infolabel As Label()
         Dim inforows As Integer()
         Dim selectedtxt As String
         Dim exedir As String = Strings.Left(Application.ExecutablePath, InStrRev(Application.ExecutablePath, IO.Path.DirectorySeparatorChar))
         Dim noimg_array As String() = {"", exedir + "img" & IO.Path.DirectorySeparatorChar & "noimg.jpg"}
-        Dim dudname As TextBox()
+        Dim condboxes As TextBox()
 
         ' -1 means no module matched. Every later read of data(index0 + k) depends on this search
         ' succeeding.
         index0 = -1
         selectedtxt = ComboBox5.Text
-        noimgtmp = 0
         For i0 = 0 To ntype - 1
             If data(i0 * ndatcolumn) = selectedtxt Then
                 index0 = ndatcolumn * i0
@@ -82,7 +80,7 @@ Partial Public Class Form1
 
         infolabel = New Label() {Label58, Label59, Label60, Label61, Label62, Label63}
         inforows = New Integer() {0, 1, 3, 4, 5, 2}
-        dudname = New TextBox() {TextBox14, TextBox15, TextBox16, TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox24, TextBox25}
+        condboxes = New TextBox() {TextBox14, TextBox15, TextBox16, TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox24, TextBox25}
 
 
         If index0 = -1 Then
@@ -95,7 +93,7 @@ Partial Public Class Form1
         Else
             ' The third default is Int(field 5 * 0.353), for example 100 -> 35. Fields 7 and 8
             ' fill two pairs of boxes.
-            dattmp0 = New String() {60, 10, Int(data(index0 + 5) * 0.353), 0.9, 1, data(index0 + 6), data(index0 + 7), data(index0 + 8), data(index0 + 7), data(index0 + 8)}
+            defaults = New String() {60, 10, Int(data(index0 + 5) * 0.353), 0.9, 1, data(index0 + 6), data(index0 + 7), data(index0 + 8), data(index0 + 7), data(index0 + 8)}
             noimg_array(0) = exedir + "img" & IO.Path.DirectorySeparatorChar + data(index0 + 2) + ".jpg"
             If My.Computer.FileSystem.FileExists(noimg_array(0)) Then PictureBox1.ImageLocation = noimg_array(0) Else PictureBox1.ImageLocation = noimg_array(1)
 
@@ -103,18 +101,18 @@ Partial Public Class Form1
                 infolabel(t2).Text = data(index0 + inforows(t2))
             Next t2
 
-            For t1 = 0 To dudname.Count - 1
-                dudname(t1).Text = dattmp0(t1)
+            For t1 = 0 To condboxes.Count - 1
+                condboxes(t1).Text = defaults(t1)
             Next t1
 
             For t3 = 6 To 9
                 ' For IPM types, or when field 7 is not numeric, boxes 6-9 show "N/A" and cannot
                 ' be edited.
                 If InStr(data(index0 + 1), "IPM") <> 0 Or Not IsNumeric(data(index0 + 7)) Then
-                    dudname(t3).Text = "N/A"
-                    dudname(t3).ReadOnly = True
+                    condboxes(t3).Text = "N/A"
+                    condboxes(t3).ReadOnly = True
                 Else
-                    dudname(t3).ReadOnly = False
+                    condboxes(t3).ReadOnly = False
                 End If
             Next t3
             RadioButton6.Checked = True
@@ -204,12 +202,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub rthcalc()
-        Dim rthadatamtx As Double() = {0.006149523, 0.034030827, 0.625845127, 0.333974523}
+        Dim rthshare As Double() = {0.006149523, 0.034030827, 0.625845127, 0.333974523}
 
-        Dim currentint As Double() = New Double(3) {}
+        Dim rthvalue As Double() = New Double(3) {}
         Dim bfwm As Double
 
-        Dim dudlist As Double() = {1, 10, 50, 200}
+        Dim tthvalue As Double() = {1, 10, 50, 200}
 
 
         ' index0 is the start offset of the selected row in the flat data array, so data(index0 +
@@ -219,18 +217,18 @@ Partial Public Class Form1
         For i = 0 To 3
             ' A worked case: if bfwm = 1.562269 and the factor is 1, each value equals its
             ' coefficient, and the four sum to 0.999.
-            currentint(i) = rthadatamtx(i) * Math.Pow(bfwm / 1.562269, -0.96571) * (1000 - DomainUpDown1.SelectedIndex * 5) / 100
-            dudlist(i) = dudlist(i) * (1000 - DomainUpDown2.SelectedIndex * 5) / 100
+            rthvalue(i) = rthshare(i) * Math.Pow(bfwm / 1.562269, -0.96571) * (1000 - DomainUpDown1.SelectedIndex * 5) / 100
+            tthvalue(i) = tthvalue(i) * (1000 - DomainUpDown2.SelectedIndex * 5) / 100
         Next
 
-        TextBox4.Text = vbfunction.numdisp(currentint(0), 3)
-        TextBox5.Text = vbfunction.numdisp(currentint(1), 3)
-        TextBox6.Text = vbfunction.numdisp(currentint(2), 3)
-        TextBox7.Text = vbfunction.numdisp(currentint(3), 3)
-        TextBox8.Text = dudlist(0)
-        TextBox9.Text = dudlist(1)
-        TextBox10.Text = dudlist(2)
-        TextBox11.Text = dudlist(3)
+        TextBox4.Text = vbfunction.numdisp(rthvalue(0), 3)
+        TextBox5.Text = vbfunction.numdisp(rthvalue(1), 3)
+        TextBox6.Text = vbfunction.numdisp(rthvalue(2), 3)
+        TextBox7.Text = vbfunction.numdisp(rthvalue(3), 3)
+        TextBox8.Text = tthvalue(0)
+        TextBox9.Text = tthvalue(1)
+        TextBox10.Text = tthvalue(2)
+        TextBox11.Text = tthvalue(3)
     End Sub
 
     Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextBox4.TextChanged
