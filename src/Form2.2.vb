@@ -235,28 +235,28 @@ Partial Public Class Form2
         ' The folder is stored before the error check, so it changes even when the file could not
         ' be written.
         Form1.rstfolder = Strings.Left(fk(1), InStrRev(fk(1), IO.Path.DirectorySeparatorChar) - 1)
-        Dim pp As TextWriter
+        Dim tw As TextWriter
         If fk(0) = 2 Then
             MsgBox(Form1.msg(0)("filesave_error0") & fk(1) & Form1.msg(0)("filesave_error1"), MsgBoxStyle.Critical)
             Exit Sub
         End If
-        pp = fk(2)
+        tw = fk(2)
 
         Dim csvtab As Boolean = True
         If Strings.Right(fk(1), 3) = "txt" Then csvtab = False
 
-        Dim cammatab As String
+        Dim delim As String
         ' Comma-separated files use a semicolon when Form1.decdot is off, so decimal commas
         ' written by CStr do not split numbers.
         If Not csvtab Then
-            cammatab = Chr(9)
+            delim = Chr(9)
         ElseIf Form1.decdot Then
-            cammatab = ","
+            delim = ","
         Else
-            cammatab = ";"
+            delim = ";"
         End If
 
-        pp.WriteLine(header.Replace(Chr(9), cammatab))
+        tw.WriteLine(header.Replace(Chr(9), delim))
 
         Dim i As Integer
         ' yy and cap share indices: 0 is time, 1 to 7 are losses, 8 to 19 are temperatures, and 20
@@ -326,23 +326,23 @@ Partial Public Class Form2
 
         Dim j As Integer
         For j = 0 To maxnum - 2
-            pp.Write(cap(csvnums(j)) + cammatab)
+            tw.Write(cap(csvnums(j)) + delim)
         Next
         ' The last column ends the line instead of taking a separator, so rows carry no trailing
         ' separator.
-        pp.Write(cap(csvnums(maxnum - 1)) + vbCrLf)
+        tw.Write(cap(csvnums(maxnum - 1)) + vbCrLf)
 
         Dim ii As Double
         ' Every selected yy array must hold at least nsampdat values. ii is a Double and is
         ' converted to an index on each access.
         For ii = 0 To nsampdat - 1
             For j = 0 To maxnum - 2
-                pp.Write(CStr(yy(csvnums(j))(ii)) + cammatab) 'nsampdat intsize+1
+                tw.Write(CStr(yy(csvnums(j))(ii)) + delim) 'nsampdat intsize+1
             Next
-            pp.Write(CStr(yy(csvnums(maxnum - 1))(ii)) + vbCrLf) 'nsampdat intsize+1
+            tw.Write(CStr(yy(csvnums(maxnum - 1))(ii)) + vbCrLf) 'nsampdat intsize+1
         Next ii
 
-        pp.Close()
+        tw.Close()
 
     End Sub
 

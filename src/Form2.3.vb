@@ -34,12 +34,12 @@ Partial Public Class Form2
     Friend WithEvents Label31 As System.Windows.Forms.Label
 
     Private Sub graphparameterset()
-        Dim a()() As Double = {fo, fc, ic, pf, modr, vcc, rgon, rgoff}
-        Dim g(2)()() As Double
+        Dim inputs()() As Double = {fo, fc, ic, pf, modr, vcc, rgon, rgoff}
+        Dim g(numpic - 1)()() As Double
 
-        ' This scales fc in place, for example 5000 to 5. The array a holds references to the same
-        ' arrays, so a(1) also sees the scaled values. Running this method twice would divide
-        ' again.
+        ' This scales fc in place, for example 5000 to 5. The array inputs holds references to the
+        ' same arrays, so inputs(1) also sees the scaled values. Running this method twice would
+        ' divide again.
         For i As Integer = 0 To nsamp - 1
             fc(i) /= 1000
         Next i
@@ -61,7 +61,7 @@ Partial Public Class Form2
             ' For caltag 2, the x axis of all three charts shows the swept parameter chosen by
             ' blanknum. For blanknum 3 and 4 the title gets no unit and unit stays empty.
             If caltag = 2 Then
-                For i As Integer = 0 To 2
+                For i As Integer = 0 To numpic - 1
                     Me.title(i)(0) = labelx(blanknum).Text
                     Dim units As String = ""
                     If (blanknum <> 3) And (blanknum <> 4) Then
@@ -86,7 +86,7 @@ Partial Public Class Form2
         Dim xaxis(nx - 1) As Double
         If caltag = 2 Then
             For i As Integer = 0 To nx - 1
-                xaxis(i) = a(blanknum)(i)
+                xaxis(i) = inputs(blanknum)(i)
             Next i
         Else
             For i As Integer = 0 To nx - 1
