@@ -405,11 +405,11 @@ Public Class vbfunction
         Next
         Dim wdata((1024 - 1)) As Byte
         Dim cwp As Integer = 0
-        Dim rikuhangare As String
+        Dim fieldtext As String
         For i = 0 To numW - 1
-            rikuhangare = data(op(i))
-            For j = 0 To rikuhangare.Length - 1
-                alpha = Asc(rikuhangare.Chars(j))
+            fieldtext = data(op(i))
+            For j = 0 To fieldtext.Length - 1
+                alpha = Asc(fieldtext.Chars(j))
                 ' Unmapped codes below 127 are written as 0, and a code above 126 raises an
                 ' exception.
                 wdata(cwp) = sorti(alpha)
