@@ -14,22 +14,20 @@ Partial Public Class Form1
             Dim condition1 As New List(Of String)
             cob(i).SelectedIndex = -1
             cob(i).Items.Clear()
-            Dim counter As Integer = -1
             For j = 0 To ntype - 1
                 Dim condition As Byte = 1
                 For k = 0 To 3
                     If data(ndatcolumn * j + cobindex(k)) <> cob(k).Text And cob(k).SelectedIndex <> -1 Then condition = 0
                 Next
                 If condition = 1 Then
-                    counter += 1
                     condition1.Add(data(ndatcolumn * j + cobindex(i)))
                 End If
             Next
-            Dim removeduplicates As Byte
+            Dim numtag As Byte
             ' Only filters 2 and 3 pass 1 to getdistinctlist.
-            If i = 2 Or i = 3 Then removeduplicates = 1 Else removeduplicates = 0
+            If i = 2 Or i = 3 Then numtag = 1 Else numtag = 0
             If condition1.Count <> 0 Then
-                Dim finallist1 As SortedList = vbfunction.getdistinctlist(condition1, removeduplicates)
+                Dim finallist1 As SortedList = vbfunction.getdistinctlist(condition1, numtag)
                 With cob(i).Items
                     For t = 0 To finallist1.Count - 1
                         .Add(finallist1.GetByIndex(t))

@@ -216,29 +216,27 @@ Public Class dgvhandle
     Public Shared Function getselectedcells(ByVal dgv As DataGridView) As Integer()()
         Dim pselectCol As New List(Of Integer)
         Dim pselectRow As New List(Of Integer)
-        ' This variable ends up holding the largest column index, and maximumcolumselect the
-        ' smallest, which is the order written to out(2).
-        Dim minimumcolumselect As Integer = 0
-        Dim maximumcolumselect As Integer = dgv.ColumnCount
-        Dim minimumrowselect As Integer = 0
-        Dim maximumrowselect As Integer = dgv.RowCount
+        Dim maximumcolumselect As Integer = 0
+        Dim minimumcolumselect As Integer = dgv.ColumnCount
+        Dim maximumrowselect As Integer = 0
+        Dim minimumrowselect As Integer = dgv.RowCount
         Dim slctcell As DataGridViewSelectedCellCollection = dgv.SelectedCells
         For Each selectedcell As DataGridViewCell In slctcell
             Dim i As Integer = selectedcell.ColumnIndex
             Dim j As Integer = selectedcell.RowIndex
             pselectCol.Add(i)
             pselectRow.Add(j)
-            If minimumcolumselect < i Then
-                minimumcolumselect = i
-            End If
-            If maximumcolumselect > i Then
+            If maximumcolumselect < i Then
                 maximumcolumselect = i
             End If
-            If minimumrowselect < j Then
-                minimumrowselect = j
+            If minimumcolumselect > i Then
+                minimumcolumselect = i
             End If
-            If maximumrowselect > j Then
+            If maximumrowselect < j Then
                 maximumrowselect = j
+            End If
+            If minimumrowselect > j Then
+                minimumrowselect = j
             End If
         Next
         Dim out As Integer()()
@@ -246,14 +244,14 @@ Public Class dgvhandle
         out(0) = pselectCol.ToArray
         out(1) = pselectRow.ToArray
         ReDim out(2)(4)
-        out(2)(0) = maximumcolumselect
-        out(2)(1) = minimumcolumselect
-        out(2)(2) = maximumrowselect
-        out(2)(3) = minimumrowselect
+        out(2)(0) = minimumcolumselect
+        out(2)(1) = maximumcolumselect
+        out(2)(2) = minimumrowselect
+        out(2)(3) = maximumrowselect
 
         ' A 2x3 block with every cell selected has 6 cells, so the flag is 0. With no selection,
         ' the bounds keep their start values and the flag is 1.
-        If (slctcell.Count = (minimumcolumselect - maximumcolumselect + 1) * (minimumrowselect - maximumrowselect + 1) And slctcell.Count <> 0) Then
+        If (slctcell.Count = (maximumcolumselect - minimumcolumselect + 1) * (maximumrowselect - minimumrowselect + 1) And slctcell.Count <> 0) Then
             out(2)(4) = 0
         Else
             out(2)(4) = 1
