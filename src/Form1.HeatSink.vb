@@ -181,16 +181,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub inputyourself2()
-        Dim box0 As TextBox = TextBox2
         If RadioButton12.Checked = True Then
-            box0.ReadOnly = False
+            TextBox2.ReadOnly = False
         Else
-            box0.ReadOnly = True
+            TextBox2.ReadOnly = True
             dud(3).SelectedIndex = 180
             If fsttag = False And index0 <> -1 Then
                 ' The factor is (1000 - index*5)/100. At the default index 180 it is 1, so the
                 ' stored value is shown unchanged. Index 170 gives 1.5.
-                box0.Text = data(index0 + 62) * (1000 - dud(3).SelectedIndex * 5) / 100
+                TextBox2.Text = data(index0 + 62) * (1000 - dud(3).SelectedIndex * 5) / 100
             End If
         End If
     End Sub

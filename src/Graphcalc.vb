@@ -77,38 +77,37 @@ Partial Public Class Graph
         Return pens
     End Function
     ''' <summary>
-    ''' Works in place: y refers to the same arrays as x, so the caller's data changes. Zeros become
+    ''' Works in place on x and returns it, so the caller's data changes. Zeros become
     ''' 1/100 of the smallest nonzero magnitude and negatives become their absolute value, so Log10
     ''' can be taken. Example: {0, -3, 0.5} becomes {0.005, 3, 0.5}. All zeros become 1e-9.
     ''' </summary>
     Public Shared Function zeroeliminate(x As Double()()) As Double()()
         Dim sure = True
-        Dim y = x
         Dim min = 0.0
-        For i = 0 To y.Count - 1
-            For j = 0 To y(i).Count - 1
-                If (y(i)(j) <> 0) Then
+        For i = 0 To x.Count - 1
+            For j = 0 To x(i).Count - 1
+                If (x(i)(j) <> 0) Then
                     If sure Then
-                        min = Math.Abs(y(i)(j))
+                        min = Math.Abs(x(i)(j))
                         sure = False
                     End If
-                    If min > Math.Abs(y(i)(j)) Then min = Math.Abs(y(i)(j))
+                    If min > Math.Abs(x(i)(j)) Then min = Math.Abs(x(i)(j))
                 End If
             Next
         Next
         If sure Then min = 0.0000001
         min /= 100
-        For i = 0 To y.Count - 1
-            For j = 0 To y(i).Count - 1
-                If y(i)(j) = 0 Then
-                    y(i)(j) = min
+        For i = 0 To x.Count - 1
+            For j = 0 To x(i).Count - 1
+                If x(i)(j) = 0 Then
+                    x(i)(j) = min
                 Else
-                    y(i)(j) = Math.Abs(y(i)(j))
+                    x(i)(j) = Math.Abs(x(i)(j))
                 End If
             Next
         Next
 
-        Return y
+        Return x
 
     End Function
     Public Shared Function rangecalc(x As Double()(), ByRef newrange As Double(), pix As Double, axistag As Boolean) As String()()
@@ -193,9 +192,8 @@ Partial Public Class Graph
         End If
         ' Result rows: 0 is the label text, 1 is the tick value as a string for positioning, 2 is
         ' the label width in pixels. -Int(-w) rounds the width up.
-        Dim Intpnum = {0, 1, 2}
         Dim intplist(2)() As String
-        For Each nn In Intpnum
+        For nn = 0 To 2
             intplist(nn) = New String(i1 - i2) {}
         Next
         Dim digit As Int64
@@ -278,9 +276,8 @@ Partial Public Class Graph
             newrange = New Double() {bottomlimit(0) * 10 ^ (bottomlimit(1)), toplimit(0) * 10 ^ (toplimit(1))}
         End If
 
-        Dim Intpnum = {0, 1, 2}
         Dim intplist(2) As List(Of String)
-        For Each nn In Intpnum
+        For nn = 0 To 2
             intplist(nn) = New List(Of String)
         Next
         Dim labelcount, intsetnum As Integer
