@@ -8,10 +8,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub conditionlimit()
-        Dim condition1tmp As String = cob(4).Text '型名初期化
+        Dim prevtype As String = cob(4).Text '型名初期化
         For i = 0 To 4
             Dim tmptxt As String = cob(i).Text
-            Dim condition1 As New List(Of String)
+            Dim matches As New List(Of String)
             cob(i).SelectedIndex = -1
             cob(i).Items.Clear()
             For j = 0 To ntype - 1
@@ -20,18 +20,18 @@ Partial Public Class Form1
                     If data(ndatcolumn * j + cobindex(k)) <> cob(k).Text And cob(k).SelectedIndex <> -1 Then condition = 0
                 Next
                 If condition = 1 Then
-                    condition1.Add(data(ndatcolumn * j + cobindex(i)))
+                    matches.Add(data(ndatcolumn * j + cobindex(i)))
                 End If
             Next
             Dim numtag As Byte
             ' Only filters 2 and 3 pass 1 to getdistinctlist.
             If i = 2 Or i = 3 Then numtag = 1 Else numtag = 0
-            If condition1.Count <> 0 Then
-                Dim finallist1 As SortedList = vbfunction.getdistinctlist(condition1, numtag)
+            If matches.Count <> 0 Then
+                Dim distinct As SortedList = vbfunction.getdistinctlist(matches, numtag)
                 With cob(i).Items
-                    For t = 0 To finallist1.Count - 1
-                        .Add(finallist1.GetByIndex(t))
-                        If tmptxt = finallist1.GetByIndex(t) And i <> 4 Then cob(i).SelectedIndex = t
+                    For t = 0 To distinct.Count - 1
+                        .Add(distinct.GetByIndex(t))
+                        If tmptxt = distinct.GetByIndex(t) And i <> 4 Then cob(i).SelectedIndex = t
                     Next
                 End With
             End If
@@ -41,7 +41,7 @@ Partial Public Class Form1
 
         ' The warning appears only when the type name changed, a module is selected, its field 1
         ' is not "V series", fsttag is False and confidential is 1.
-        If cob(4).Text <> condition1tmp And (index0 <> -1 AndAlso data(index0 + 1) <> "V series") Then
+        If cob(4).Text <> prevtype And (index0 <> -1 AndAlso data(index0 + 1) <> "V series") Then
             If fsttag = False And confidential = 1 Then MsgBox(msg(0).Item("warning") + data(index0) + msg(0).Item("notlatest"), MsgBoxStyle.Exclamation)
         End If
     End Sub

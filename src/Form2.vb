@@ -52,7 +52,7 @@ Partial Public Class Form2
         Dim fftcost, lasttime, esttime, totaltime, restcount As Double
         Dim asked As Byte
         Dim nsamp21c As Integer
-        Dim nfcyc(), niccyc(), cyccase(), cycfin(), aveval() As Double
+        Dim cycigbt(), cycfwd(), cyccase(), cycfin(), aveval() As Double
         Dim kp As Integer
         Dim nfine, ratio, stepnum As Integer
 
@@ -967,17 +967,17 @@ Partial Public Class Form2
 
                         t1cycle = 1 / fo(n)
 
-                        ReDim nfcyc(nsamp21c - 1), niccyc(nsamp21c - 1), cyccase(nsamp21c - 1), cycfin(nsamp21c - 1)
+                        ReDim cycigbt(nsamp21c - 1), cycfwd(nsamp21c - 1), cyccase(nsamp21c - 1), cycfin(nsamp21c - 1)
 
                         For i = 0 To nsamp21c - 1
                             sw = CInt(Int(i * nsamp1c / nsamp21c))
 
-                            nfcyc(i) = lossres(0)(sw) + (lossres(0)((sw + 1) Mod nsamp1c) - lossres(0)(sw)) * (i / nsamp21c - sw / nsamp1c) * nsamp1c
-                            niccyc(i) = lossres(1)(sw) + (lossres(1)((sw + 1) Mod nsamp1c) - lossres(1)(sw)) * (i / nsamp21c - sw / nsamp1c) * nsamp1c
+                            cycigbt(i) = lossres(0)(sw) + (lossres(0)((sw + 1) Mod nsamp1c) - lossres(0)(sw)) * (i / nsamp21c - sw / nsamp1c) * nsamp1c
+                            cycfwd(i) = lossres(1)(sw) + (lossres(1)((sw + 1) Mod nsamp1c) - lossres(1)(sw)) * (i / nsamp21c - sw / nsamp1c) * nsamp1c
                         Next
 
-                        ta12 = rfft(losstotemp(fft(nfcyc), t1cycle, igbtrth, igbttth)(0))
-                        ta22 = rfft(losstotemp(fft(niccyc), t1cycle, fwdrth, fwdtth)(0))
+                        ta12 = rfft(losstotemp(fft(cycigbt), t1cycle, igbtrth, igbttth)(0))
+                        ta22 = rfft(losstotemp(fft(cycfwd), t1cycle, fwdrth, fwdtth)(0))
                         ReDim tigbt(nsamp21c - 1)
                         ReDim tfwd(nsamp21c - 1)
                         ReDim tcase(nsamp21c - 1)
@@ -987,7 +987,7 @@ Partial Public Class Form2
 
                         If calhsink Then
                             For i = 0 To nsamp21c - 1
-                                cyccase(i) = nfcyc(i) + niccyc(i)
+                                cyccase(i) = cycigbt(i) + cycfwd(i)
                                 cycfin(i) = cyccase(i) * 6
                             Next
                             ta13 = rfft(losstotemp(fft(cyccase), t1cycle, caserth, casetth)(0))
